@@ -176,7 +176,7 @@ Module Datei
                 ' longer read into it.
                 FileGet(DateiNr, LastGenDaten)
             Catch ex As Exception 'anderes Datenformat (alt) lesen und bei 08 Format überführen
-                FileGet(DateiNr, LastGenDatenALT)
+                FileGet(DateiNr, LastGenDatenALT, 1)
                 Call LastGenDatenVersionUeberfueren08()
             End Try
 
@@ -291,7 +291,7 @@ Module Datei
             Try
                 FileGet(DateiNr, LastGenDaten)
             Catch ex As Exception 'anderes Datenformat (alt) lesen und bei 08 Format überführen
-                FileGet(DateiNr, LastGenDatenALT)
+                FileGet(DateiNr, LastGenDatenALT, 1)
                 Call LastGenDatenVersionUeberfueren08()
             End Try
 
@@ -804,7 +804,7 @@ Module Datei
         HilfStr &= CStr(Math.Round(LastGenWindDaten.cp1_DachWand(20), 3)) & ";cpS1F" & AnstroemBez & ";Aussendruckbeiwert Dach cpS1,F" & AnstroemBez & vbCrLf
         HilfStr &= CStr(Math.Round(LastGenWindDaten.cpD_Dach(20), 3)) & ";cpDF" & AnstroemBez & ";Aussendruckbeiwert Dach cpD,F" & AnstroemBez & vbCrLf
 
-        HilfStr &= CStr(Math.Round(LastGenWindDaten.cp10_DachWand(21), 3)) & ";cp10G" & AnstroemBez & ";Aussendruckbeiwert Dach cpS10,G" & AnstroemBez & vbCrLf
+        HilfStr &= CStr(Math.Round(LastGenWindDaten.cp10_DachWand(21), 3)) & ";cpS10G" & AnstroemBez & ";Aussendruckbeiwert Dach cpS10,G" & AnstroemBez & vbCrLf
         HilfStr &= CStr(Math.Round(LastGenWindDaten.cp1_DachWand(21), 3)) & ";cpS1G" & AnstroemBez & ";Aussendruckbeiwert Dach cpS1,G" & AnstroemBez & vbCrLf
         HilfStr &= CStr(Math.Round(LastGenWindDaten.cpD_Dach(21), 3)) & ";cpDG" & AnstroemBez & ";Aussendruckbeiwert Dach cpD,G" & AnstroemBez & vbCrLf
 

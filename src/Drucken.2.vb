@@ -1978,6 +1978,8 @@ Partial Module Drucken
 
         ' The wind section appears when any of the four roof or wall wind options is selected.
         If Datei.LastGenDaten.LastDach_Windsog Or Datei.LastGenDaten.LastWand_Windsog Or Datei.LastGenDaten.LastDach_Winddruck Or Datei.LastGenDaten.LastWand_Winddruck Then
+            ' Canopy and free-standing roofs print as Dachform 4 to 7 with Sonderfall_Dachform set.
+            LastGenWind.Sonderfall_Dachform_aktivieren(True)
 
 
             Vorschub(1)
@@ -3249,6 +3251,7 @@ Partial Module Drucken
 
 
             End If
+            LastGenWind.Sonderfall_Dachform_aktivieren(False)
         End If
 
 

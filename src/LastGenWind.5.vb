@@ -4,6 +4,8 @@ Partial Module LastGenWind
     Public Sub cpWert_Pultdach_EC1() 'Pultdach EC1
         Dim j As Integer, i, k, l As Integer, temp As Single
         Dim DN As Double
+        Dim cpD_Dach() As Single = LastGenWindDaten.cpD_Dach, cp10_DachWand() As Single = LastGenWindDaten.cp10_DachWand, cp1_DachWand() As Single = LastGenWindDaten.cp1_DachWand
+        Dim BereichBez() As String = LastGenWindDaten.BereichBez, DNG As Single = LastGenWindDaten.DNG, Zusammenfassen As Boolean = LastGenWindDaten.Zusammenfassen
         ' The pitch is clamped to the tabulated range of 5° to 75°, so flatter or steeper roofs
         ' get the values of the end column, e.g. a pitch of 2° gives cp10 for Fh.90 = -2.1.
         DN = DNG

@@ -195,6 +195,10 @@ Weiter1:
 
     Public Sub cpWerteErmitteln(Optional ByVal Wand As Boolean = False)
         If Wand = False Then
+            ' A canopy (8) and free-standing roofs (14 to 17) run as Dachform 4 to 7 with
+            ' Sonderfall_Dachform set; afterwards LastGenWindDaten holds the real Dachform again.
+            Dim SonderfallHierAktiviert As Boolean = Not SonderfallAktiv
+            If SonderfallHierAktiviert Then Sonderfall_Dachform_aktivieren(True)
             LastGenWindDaten.nBereiche = 24
             ' ReDim without Preserve empties the arrays before the cpWert_ routine fills them.
             ReDim LastGenWindDaten.cp10_DachWand(LastGenWindDaten.nBereiche)
@@ -223,6 +227,7 @@ Weiter1:
                 Case Else
                     cpWert_FlachdachScharfkantig()
             End Select
+            If SonderfallHierAktiviert Then Sonderfall_Dachform_aktivieren(False)
         Else
             LastGenWindDaten.nBereiche = 10
             ReDim LastGenWindDaten.cp10_DachWand(LastGenWindDaten.nBereiche)

@@ -309,7 +309,7 @@ Public Class childBasis
         If BackupDachform < 10 Then
           LastGenWindDaten.Dachform = BackupDachform
         Else
-          LastGenWindDaten.Dachform = LastGenWindDaten.Dachform - 10
+          LastGenWindDaten.Dachform = BackupDachform - 10
           LastGenWindDaten.hp = 1
           LastGenWindDaten.r = 1
         End If

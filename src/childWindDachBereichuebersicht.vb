@@ -32,6 +32,8 @@ Partial Public Class childWindDachBereichuebersicht
 
     Private Sub EingabeIni()
         RefreshFieldColors()
+        ' Canopy and free-standing roofs are laid out as Dachform 4 to 7 with Sonderfall_Dachform set.
+        LastGenWind.Sonderfall_Dachform_aktivieren(True)
         LastGenWind.WerteUebertragen(AnzTyp)
 
         ' Only one of Abstand_B and Abstand_L is ever non-zero. Below 4 both are zero. Form 4
@@ -86,6 +88,7 @@ Partial Public Class childWindDachBereichuebersicht
         'Timer1 simuliert die Klick-Ini-Anforderung 
         IniCount = IniCount + 1
         Timer1.Enabled = True
+        LastGenWind.Sonderfall_Dachform_aktivieren(False)
 
     End Sub
 

@@ -121,9 +121,9 @@ Public Class dlgHardlock
         txtBenutzer.Text = UserInfo.BenutzerName
         CheckBoxAdmin.Checked = UserInfo.Administrator
         TxtSollSN2.Text = LastGenFreischaltungen.SollSerienNummer
-        Check99.Text = LastGenSchalterInfo.Item(99).ToString
+        Check99.Text = LastGenSchalterInfo(99).ToString
         Check99.Checked = LastGenFreischaltungen.Schalter(99)
-        Check98.Text = LastGenSchalterInfo.Item(98).ToString
+        Check98.Text = LastGenSchalterInfo(98).ToString
         Check98.Checked = LastGenFreischaltungen.Schalter(98)
         lblPfad.Text = LastGenEinstellungsDatei.HardlockPfad
         CurrHardlockSN = HardlockSN(LastGenEinstellungsDatei.HardlockPfad)

@@ -35,11 +35,11 @@ Public Class dlgLasteinzugsflaechen
         ' replaced on save rather than written into.
         ReDim Flaechen(8)
         i = 0
-        ' Controls are visited in collection order, not Tag order, and all nine boxes are read;
-        ' the sort below makes the order irrelevant.
+        ' Controls are visited in collection order, not Tag order; the sort below makes the order
+        ' irrelevant. Disabled boxes stay 0, so an old value there cannot sort ahead of the entries.
         For Each box In PanelBoxes.Controls
 
-            Flaechen(i) = CSng(box.Wert)
+            If box.Enabled Then Flaechen(i) = CSng(box.Wert)
             i = i + 1
 
         Next
