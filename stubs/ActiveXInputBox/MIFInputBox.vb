@@ -21,6 +21,17 @@ Namespace ActiveXInputBox
         Private mNachkommaStellen As Short = 2
         Private mAnzeigen As Boolean
 
+        ' The forms give every box a dark blue BackColor; it colours the number on a white field, so
+        ' the entry stays readable.
+        Public Shadows Property BackColor As System.Drawing.Color
+            Get
+                Return ForeColor
+            End Get
+            Set(ByVal value As System.Drawing.Color)
+                ForeColor = value
+            End Set
+        End Property
+
         Public Property Min As Double = 0
         Public Property Max As Double = 9999
 
