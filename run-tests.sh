@@ -13,8 +13,8 @@ fi
 # Mono's print preview needs an installed printer: CUPS with the cups-pdf printer as default.
 if ! lpstat -d 2>/dev/null | grep -q PDF; then
   pgrep -x cupsd >/dev/null || $SUDO cupsd
-  sleep 2
-  $SUDO lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null
+  for _ in $(seq 30); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 1; done
+  $SUDO lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd
   $SUDO lpadmin -d PDF
 fi
 dotnet build tests/LastGen.Tests/LastGen.Tests.vbproj -c Release -nologo

@@ -4,7 +4,7 @@
 ' AfterKontrolle; typing raises EingabeGeaendert. Setting Wert from code only shows the value.
 Imports System.Globalization
 
-Namespace ActiveXInputBox
+Namespace Global.ActiveXInputBox
 
     Public Class MIFInputBox
         Inherits System.Windows.Forms.TextBox
