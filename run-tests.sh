@@ -12,10 +12,13 @@ if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null || ! command
 fi
 # Mono's print preview needs an installed printer: CUPS with the cups-pdf printer as default.
 if ! lpstat -d 2>/dev/null | grep -q PDF; then
-  pgrep -x cupsd >/dev/null || $SUDO cupsd
-  for _ in $(seq 30); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 1; done
-  $SUDO lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd
-  $SUDO lpadmin -d PDF
+  for _ in $(seq 30); do
+    lpstat -r 2>/dev/null | grep -q "is running" || $SUDO cupsd 2>/dev/null || true
+    $SUDO lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null \
+      && $SUDO lpadmin -d PDF && break
+    sleep 1
+  done
+  lpstat -d | grep -q PDF
 fi
 dotnet build tests/LastGen.Tests/LastGen.Tests.vbproj -c Release -nologo
 RUNNER=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)
