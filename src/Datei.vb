@@ -131,7 +131,7 @@ Module Datei
     Public obererSeitenrand, untererSeitenrand, linkerSeitenrand, rechterSeitenrand As Single
     Public Arg_Datei As String
     ''' <summary>
-    ''' Stays True until the first failed open in DateiListeOeffnen.
+    ''' Stays True until the first failed open in DateiListeOeffnen or the end of the start-up open.
     ''' </summary>
     Public Dateilesen_nach_NeuStart As Boolean = True
     ''' <summary>
@@ -257,9 +257,8 @@ Module Datei
             ' Any failure resets the program to an empty project, so values from a partly read
             ' file do not stay in the globals.
             Call DatenReset()
-            ' While Dateilesen_nach_NeuStart is still True, the error message is suppressed. The
-            ' flag is cleared on the first failure, so only that first failed open stays silent
-            ' and every later failure is reported.
+            ' While Dateilesen_nach_NeuStart is still True (the open at start), the error message
+            ' is suppressed; every later failure is reported.
             If Dateilesen_nach_NeuStart = False Then
                 MsgBox("Fehler beim Öffnen der Datei!", MsgBoxStyle.Critical, "Datei Öffnen")
             End If
@@ -481,6 +480,7 @@ Module Datei
         LastGenDaten.LastWand_Winddruck = False
         LastGenDaten.LastWand_Windsog = False
         LastGenDaten.OrtIndex = 56897
+        LastGenDaten.HuNN = 0
         LastGenDaten.DruckOptionen.Ueberschrift = "Lastzusammenstellung Pos. 1"
         LastGenDaten.DruckOptionen.KommentAnfangDrucken = False
         LastGenDaten.DruckOptionen.KommentAnfangNZeilen = 0

@@ -354,69 +354,15 @@ Partial Module Drucken
     End Sub
 
     ''' <summary>
-    ''' Canopy and free-standing roofs, placed by the zone labels of the first direction. Canopy:
-    ''' B strips eVordach wide along both sides, A between. Free-standing roofs (EN 1991-1-4, 7.3):
-    ''' B/C along the edges (L/10 at the top and bottom, B/10 at the sides), A inside, and D as a
-    ''' strip d/10 wide along the ridge of a duopitch roof.
+    ''' Canopy and free-standing roofs: the zones of WindsogDachGrafik.SonderDachBereiche, placed by
+    ''' the zone labels of the first direction.
     ''' </summary>
     Private Sub SonderDachZonen(ByVal Zonen As List(Of GrafikZone), ByVal Dachform As Integer, ByVal GebB As Single, ByVal GebL As Single, ByVal Bez(,) As String, ByVal OZ(,) As Integer)
-        Dim FeldA As Integer = -1
-        Dim FeldRand As Integer = -1
-        Dim FeldD As Integer = -1
-        Dim rx, ry, ax0, ay0, ax1, ay1, D0, D1 As Single
-
-        For Feld As Integer = 5 To 0 Step -1
-            Select Case Trim(Bez(0, Feld))
-                Case "A"
-                    FeldA = Feld
-                Case "B", "C", "B/C"
-                    FeldRand = Feld
-                Case "D"
-                    FeldD = Feld
-            End Select
+        Dim R As RectangleF
+        For Each z As KeyValuePair(Of Integer, RectangleF) In WindsogDachGrafik.SonderDachBereiche(Dachform, GebB, GebL, New String() {Bez(0, 0), Bez(0, 1), Bez(0, 2), Bez(0, 3), Bez(0, 4), Bez(0, 5)})
+            R = z.Value
+            ZoneHinzu(Zonen, z.Key, Bez(0, z.Key), OZ(0, z.Key), -1, PlanRechteck(R.Left, R.Top, R.Right, R.Bottom))
         Next
-
-        If Dachform = 8 Then
-            rx = Math.Min(eVordach, GebB / 2)
-            SonderZoneHinzu(Zonen, FeldRand, Bez, OZ, 0, 0, rx, GebL)
-            SonderZoneHinzu(Zonen, FeldRand, Bez, OZ, GebB - rx, 0, GebB, GebL)
-            ax0 = rx
-            ay0 = 0
-            ax1 = GebB - rx
-            ay1 = GebL
-        Else
-            rx = GebB / 10
-            ry = GebL / 10
-            SonderZoneHinzu(Zonen, FeldRand, Bez, OZ, 0, 0, GebB, ry)
-            SonderZoneHinzu(Zonen, FeldRand, Bez, OZ, 0, GebL - ry, GebB, GebL)
-            SonderZoneHinzu(Zonen, FeldRand, Bez, OZ, 0, ry, rx, GebL - ry)
-            SonderZoneHinzu(Zonen, FeldRand, Bez, OZ, GebB - rx, ry, GebB, GebL - ry)
-            ax0 = rx
-            ay0 = ry
-            ax1 = GebB - rx
-            ay1 = GebL - ry
-        End If
-
-        If FeldD >= 0 And Dachform = 16 Then
-            D0 = Math.Max(LastGenWind.LastGenWindDaten.LF - GebL / 20, ay0)
-            D1 = Math.Min(LastGenWind.LastGenWindDaten.LF + GebL / 20, ay1)
-            SonderZoneHinzu(Zonen, FeldD, Bez, OZ, ax0, D0, ax1, D1)
-            SonderZoneHinzu(Zonen, FeldA, Bez, OZ, ax0, ay0, ax1, D0)
-            SonderZoneHinzu(Zonen, FeldA, Bez, OZ, ax0, D1, ax1, ay1)
-        ElseIf FeldD >= 0 And Dachform = 17 Then
-            D0 = Math.Max(LastGenWind.LastGenWindDaten.BF - GebB / 20, ax0)
-            D1 = Math.Min(LastGenWind.LastGenWindDaten.BF + GebB / 20, ax1)
-            SonderZoneHinzu(Zonen, FeldD, Bez, OZ, D0, ay0, D1, ay1)
-            SonderZoneHinzu(Zonen, FeldA, Bez, OZ, ax0, ay0, D0, ay1)
-            SonderZoneHinzu(Zonen, FeldA, Bez, OZ, D1, ay0, ax1, ay1)
-        Else
-            SonderZoneHinzu(Zonen, FeldA, Bez, OZ, ax0, ay0, ax1, ay1)
-        End If
-    End Sub
-
-    Private Sub SonderZoneHinzu(ByVal Zonen As List(Of GrafikZone), ByVal Feld As Integer, ByVal Bez(,) As String, ByVal OZ(,) As Integer, ByVal x0 As Single, ByVal y0 As Single, ByVal x1 As Single, ByVal y1 As Single)
-        If Feld < 0 Or x1 <= x0 Or y1 <= y0 Then Exit Sub
-        ZoneHinzu(Zonen, Feld, Bez(0, Feld), OZ(0, Feld), -1, PlanRechteck(x0, y0, x1, y1))
     End Sub
 
     ''' <summary>

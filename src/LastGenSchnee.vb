@@ -141,11 +141,9 @@ Module LastGenSchnee
     ''' Values of a new project: German zone 2 at its minimum 0.85 kN/m², flat roof, drift type 1.
     ''' </summary>
     Public Sub LastGenSchneeIni()
+        SchneeStandortIni()
         For i As Integer = 0 To 8
             With LastGenSchneeDaten(i)
-                .Zone = 3
-                .sk = 0.85
-                .Norddeutschland = False
                 .DNG = 0
                 .Mue1 = 0.8
                 .SA_Opt = 1
@@ -167,6 +165,17 @@ Module LastGenSchnee
             End With
         Next
         AktSchneeanhaufung = 0
+    End Sub
+
+    ''' <summary>
+    ''' Site values of a new project in all records: German zone 2 at its minimum 0.85 kN/m².
+    ''' </summary>
+    Public Sub SchneeStandortIni()
+        For i As Integer = 0 To 8
+            LastGenSchneeDaten(i).Zone = 3
+            LastGenSchneeDaten(i).sk = 0.85
+            LastGenSchneeDaten(i).Norddeutschland = False
+        Next
     End Sub
 
     ''' <summary>

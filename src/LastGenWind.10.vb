@@ -85,18 +85,80 @@ Partial Module LastGenWind
     '*****************************************************************************************
     'SATTEL * FIRST PARALLEL ZUR KURZEN SEITE
     ''' <summary>
-    ''' Free-standing duopitch and trough roofs (Backup_Dachform 16, 17) have no table of their
-    ''' own; like every Backup_Dachform from 10 up in the mono-pitch dispatcher they get the
-    ''' free-standing table, which clamps the pitch to 0 to 30 degrees.
+    ''' Free-standing duopitch and trough roofs (Backup_Dachform 16, 17) take their own table.
     ''' </summary>
     Public Sub cpWert_SattelFirstParallelZuKurzerSeite()
         If Sonderfall_Dachform And Backup_Dachform >= 10 Then
-            cpWert_Pultdach_freistehend_EC1()
+            cpWert_Satteldach_freistehend_EC1()
         ElseIf Datei.LastGenDaten.Zusatzoptionen = "ÖNORM" Or Datei.LastGenDaten.Zusatzoptionen = "DIN EN" Then
             cpWert_Satteldach_EC1()
         Else
             cpWert_Satteldach_DIN1055()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Free-standing duopitch roof, or trough roof with a negative pitch, after DIN EN 1991-1-4
+    ''' Table 7.7 (cp,net): DNG from -20 to +30 degrees, linear between the rows (0 degrees between
+    ''' -5 and +5). As in cpWert_Pultdach_freistehend_EC1 the pressure (max, all blockages) goes
+    ''' into cpD_Dach and the suction, the worse of the blockages hp and r between min at 0 and
+    ''' min at 1, into cp10_DachWand and cp1_DachWand; B and C together as "B/C" (slot 3), A (slot
+    ''' 4) and D at the ridge (slot 6), alike in all four directions.
+    ''' </summary>
+    Public Sub cpWert_Satteldach_freistehend_EC1()
+        ' Pitch, then zones A, B, C, D for max (all blockages), min at 0 and min at 1.
+        Dim Tabelle(,) As Single = { _
+            {-20, 0.8, 1.6, 0.6, 1.7, -0.9, -1.3, -1.6, -0.6, -1.5, -2.4, -2.4, -0.6}, _
+            {-15, 0.6, 1.5, 0.7, 1.4, -0.8, -1.3, -1.6, -0.6, -1.6, -2.7, -2.6, -0.6}, _
+            {-10, 0.6, 1.4, 0.8, 1.1, -0.8, -1.3, -1.5, -0.6, -1.6, -2.7, -2.6, -0.6}, _
+            {-5, 0.5, 1.5, 0.8, 0.8, -0.7, -1.3, -1.6, -0.6, -1.5, -2.4, -2.4, -0.6}, _
+            {5, 0.6, 1.8, 1.3, 0.4, -0.6, -1.4, -1.4, -1.1, -1.3, -2.0, -1.8, -1.5}, _
+            {10, 0.7, 1.8, 1.4, 0.4, -0.7, -1.5, -1.4, -1.4, -1.3, -2.0, -1.8, -1.8}, _
+            {15, 0.9, 1.9, 1.4, 0.4, -0.9, -1.7, -1.4, -1.8, -1.3, -2.2, -1.6, -2.1}, _
+            {20, 1.1, 1.9, 1.5, 0.4, -1.2, -1.8, -1.4, -2.0, -1.4, -2.2, -1.6, -2.1}, _
+            {25, 1.2, 1.9, 1.6, 0.5, -1.4, -1.9, -1.4, -2.0, -1.4, -2.0, -1.5, -2.0}, _
+            {30, 1.3, 1.9, 1.6, 0.7, -1.4, -1.9, -1.4, -2.0, -1.4, -1.8, -1.4, -2.0}}
+        Dim dng As Double = Math.Max(-20, Math.Min(30, LastGenWindDaten.DNG))
+        Dim z, i, k As Integer
+        Dim W(12), Druck(4), Sog(4) As Single
+
+        ' A row's pitch belongs to the band below it.
+        Do While z < Tabelle.GetUpperBound(0) - 1 AndAlso dng > Tabelle(z + 1, 0)
+            z = z + 1
+        Loop
+        For k = 1 To 12
+            W(k) = InPol(Tabelle(z, 0), Tabelle(z, k), Tabelle(z + 1, 0), Tabelle(z + 1, k), dng)
+        Next k
+        For k = 1 To 4
+            Druck(k) = W(k)
+            Sog(k) = BeruecksichtigeVersperrung(W(4 + k), W(8 + k))
+        Next k
+
+        For i = 0 To 18 Step 6
+            For k = 1 To 6
+                LastGenWindDaten.BereichBez(i + k) = ""
+            Next k
+            LastGenWindDaten.cpD_Dach(i + 3) = Math.Max(Druck(2), Druck(3))
+            LastGenWindDaten.cp10_DachWand(i + 3) = Math.Min(Sog(2), Sog(3))
+            LastGenWindDaten.BereichBez(i + 3) = "B/C"
+            LastGenWindDaten.cpD_Dach(i + 4) = Druck(1)
+            LastGenWindDaten.cp10_DachWand(i + 4) = Sog(1)
+            LastGenWindDaten.BereichBez(i + 4) = "A"
+            LastGenWindDaten.cpD_Dach(i + 6) = Druck(4)
+            LastGenWindDaten.cp10_DachWand(i + 6) = Sog(4)
+            LastGenWindDaten.BereichBez(i + 6) = "D"
+        Next i
+
+        ' siehe "Mitteilung BAM 26" Seite 5; rows 13-18 then take rows 1-6 as they stand.
+        BugfixVerstaerker()
+        For i = 1 To 24
+            LastGenWindDaten.cp1_DachWand(i) = LastGenWindDaten.cp10_DachWand(i)
+        Next i
+        For i = 1 To 6
+            LastGenWindDaten.cpD_Dach(12 + i) = LastGenWindDaten.cpD_Dach(i)
+            LastGenWindDaten.cp10_DachWand(12 + i) = LastGenWindDaten.cp10_DachWand(i)
+            LastGenWindDaten.cp1_DachWand(12 + i) = LastGenWindDaten.cp1_DachWand(i)
+        Next i
     End Sub
 
     ''' <summary>
@@ -383,10 +445,8 @@ Partial Module LastGenWind
     ''' </summary>
     Public Sub LastGenWindDachIni()
         Dim i As Integer
+        WindStandortIni()
         With LastGenWindDaten
-            .Windzone = 2
-            .Windzone_geaendert = False
-            .Gelaendekategorie = 1
             .Windlastermittlung_vereinfacht = True
             .Dachform = 0
             .B = 10
@@ -397,7 +457,6 @@ Partial Module LastGenWind
             .DNG = 5
             .BF = 5
             .LF = 10
-            .StaudruckVerfahrenVereinfacht = True
             .Staudruck = 0
             .nBereiche = 24
             ReDim .cp10_DachWand(24)
@@ -438,6 +497,18 @@ Partial Module LastGenWind
         Backup_h = 0
         nSchraffurenGebaeude = 30
         Warnung_h_zu_d = False
+    End Sub
+
+    ''' <summary>
+    ''' Site values of a new project: wind zone 2, inland, simplified method.
+    ''' </summary>
+    Public Sub WindStandortIni()
+        With LastGenWindDaten
+            .Windzone = 2
+            .Windzone_geaendert = False
+            .Gelaendekategorie = 1
+            .StaudruckVerfahrenVereinfacht = True
+        End With
     End Sub
 
 End Module

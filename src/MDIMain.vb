@@ -42,10 +42,26 @@ Public Class MDIMain
         Next
         Maske.MdiParent = Me
         Maske.Show()
+        MaskeZentrieren(Maske)
         Maske.Activate()
 
         For Each Knoten As TreeNode In TreeNavi.Nodes
             If CInt(Knoten.Tag) = musrNavigation.markiert Then TreeNavi.SelectedNode = Knoten
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' StartPosition CenterParent: every screen stands in the middle of the MDI area (Mono would
+    ''' cascade them). A screen shown before the main window takes its final size only when the
+    ''' window is shown.
+    ''' </summary>
+    Private Sub MaskeZentrieren(ByVal Maske As Form)
+        Maske.Location = New Point(Math.Max(0, (Maske.Parent.ClientSize.Width - Maske.Width) \ 2), Math.Max(0, (Maske.Parent.ClientSize.Height - Maske.Height) \ 2))
+    End Sub
+
+    Private Sub MDIMain_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        For Each Maske As Form In Me.MdiChildren
+            MaskeZentrieren(Maske)
         Next
     End Sub
 
@@ -193,11 +209,13 @@ Public Class MDIMain
         Drucken.Druckauftrag = "LastGenAusdruck"
         Dialog = New dlgDrucken
         Dialog.ShowDialog(Me)
+        Dialog.Dispose()
     End Sub
 
     Private Sub MnuHardlock_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MnuHardlock.Click
         Dim Dialog As New dlgHardlock
         Dialog.ShowDialog(Me)
+        Dialog.Dispose()
     End Sub
 #End Region
 

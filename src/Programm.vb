@@ -23,6 +23,7 @@ Module Programm
         ElseIf LastGenEinstellungsDatei.DateiListe(1) <> "" Then
             DateiListeOeffnen(1)
         End If
+        Dateilesen_nach_NeuStart = False
         NaviAkualisieren()
         NavigationIni(0)
         MDIMain.DefInstance.Anzeige()
@@ -50,6 +51,7 @@ Module Programm
 
             Dialog = New dlgDemo
             Dialog.ShowDialog()
+            Dialog.Dispose()
             Select Case Dialog.dlgDemo_Wahl
                 Case 1
                     ' Key accepted: dlgDemo has set UserInfo and LastGenFreischaltungen.

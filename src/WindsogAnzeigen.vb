@@ -199,4 +199,75 @@ Module WindsogDachGrafik
         ' MsgBox is modal, so this call blocks until the user closes it.
         MsgBox(s)
     End Sub
+
+    ''' <summary>
+    ''' Zones of a canopy (Dachform 8) or free-standing roof (14 to 17) on its plan GebB x GebL in m,
+    ''' for the screen and the printout alike, placed by the labels of the first wind direction
+    ''' (Bez(0..5) of the fields Fh, Ft, G, H, I, J). Each entry is a field and its rectangle from
+    ''' the top left corner. Canopy: B strips e = min(b1/2, d1/4) wide along both sides, A between.
+    ''' Free-standing roofs (EN 1991-1-4, 7.3): B/C along the edges (L/10 at the top and bottom,
+    ''' B/10 at the sides), A inside, and D as a strip d/10 wide along the ridge of a duopitch roof
+    ''' (at LF from the top for 16, at BF from the left for 17).
+    ''' </summary>
+    Public Function SonderDachBereiche(ByVal Dachform As Integer, ByVal GebB As Single, ByVal GebL As Single, ByVal Bez() As String) As List(Of KeyValuePair(Of Integer, RectangleF))
+        Dim Zonen As New List(Of KeyValuePair(Of Integer, RectangleF))
+        Dim FeldA As Integer = -1
+        Dim FeldRand As Integer = -1
+        Dim FeldD As Integer = -1
+        Dim rx, ry, ax0, ay0, ax1, ay1, D0, D1 As Single
+
+        For Feld As Integer = 5 To 0 Step -1
+            Select Case Trim(Bez(Feld))
+                Case "A"
+                    FeldA = Feld
+                Case "B", "C", "B/C"
+                    FeldRand = Feld
+                Case "D"
+                    FeldD = Feld
+            End Select
+        Next
+
+        If Dachform = 8 Then
+            rx = Math.Min(GebB / 2, GebL / 4)
+            SonderZoneHinzu(Zonen, FeldRand, 0, 0, rx, GebL)
+            SonderZoneHinzu(Zonen, FeldRand, GebB - rx, 0, GebB, GebL)
+            ax0 = rx
+            ay0 = 0
+            ax1 = GebB - rx
+            ay1 = GebL
+        Else
+            rx = GebB / 10
+            ry = GebL / 10
+            SonderZoneHinzu(Zonen, FeldRand, 0, 0, GebB, ry)
+            SonderZoneHinzu(Zonen, FeldRand, 0, GebL - ry, GebB, GebL)
+            SonderZoneHinzu(Zonen, FeldRand, 0, ry, rx, GebL - ry)
+            SonderZoneHinzu(Zonen, FeldRand, GebB - rx, ry, GebB, GebL - ry)
+            ax0 = rx
+            ay0 = ry
+            ax1 = GebB - rx
+            ay1 = GebL - ry
+        End If
+
+        If FeldD >= 0 And Dachform = 16 Then
+            D0 = Math.Max(LastGenWind.LastGenWindDaten.LF - GebL / 20, ay0)
+            D1 = Math.Min(LastGenWind.LastGenWindDaten.LF + GebL / 20, ay1)
+            SonderZoneHinzu(Zonen, FeldD, ax0, D0, ax1, D1)
+            SonderZoneHinzu(Zonen, FeldA, ax0, ay0, ax1, D0)
+            SonderZoneHinzu(Zonen, FeldA, ax0, D1, ax1, ay1)
+        ElseIf FeldD >= 0 And Dachform = 17 Then
+            D0 = Math.Max(LastGenWind.LastGenWindDaten.BF - GebB / 20, ax0)
+            D1 = Math.Min(LastGenWind.LastGenWindDaten.BF + GebB / 20, ax1)
+            SonderZoneHinzu(Zonen, FeldD, D0, ay0, D1, ay1)
+            SonderZoneHinzu(Zonen, FeldA, ax0, ay0, D0, ay1)
+            SonderZoneHinzu(Zonen, FeldA, D1, ay0, ax1, ay1)
+        Else
+            SonderZoneHinzu(Zonen, FeldA, ax0, ay0, ax1, ay1)
+        End If
+        Return Zonen
+    End Function
+
+    Private Sub SonderZoneHinzu(ByVal Zonen As List(Of KeyValuePair(Of Integer, RectangleF)), ByVal Feld As Integer, ByVal x0 As Single, ByVal y0 As Single, ByVal x1 As Single, ByVal y1 As Single)
+        If Feld < 0 Or x1 <= x0 Or y1 <= y0 Then Exit Sub
+        Zonen.Add(New KeyValuePair(Of Integer, RectangleF)(Feld, RectangleF.FromLTRB(x0, y0, x1, y1)))
+    End Sub
 End Module

@@ -280,6 +280,7 @@ Public Class childBasis
 
   Private Sub RadioNORM_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioÖNORM.CheckedChanged, RadioDIN.CheckedChanged, RadioDINEN.CheckedChanged
     If IniModus = False Then
+      Dim WarOENORM As Boolean = (LastGenDaten.Zusatzoptionen = "ÖNORM")
       ' Both the unchecked and the checked button raise this event. Choosing ÖNORM also sets
       ' Zusammenfassen.
       If RadioÖNORM.Checked Then LastGenDaten.Zusatzoptionen = "ÖNORM" : LastGenWindDaten.Zusammenfassen = True
@@ -287,6 +288,14 @@ Public Class childBasis
       If RadioDINEN.Checked Then LastGenDaten.Zusatzoptionen = "DIN EN"
       ' The internal pressure option is reset on every change of norm.
       LastGenWindDaten.InnendruckOpt = 0
+      ' Leaving ÖNORM: no screen sets a German site, so the Austrian site's values give way to a
+      ' new project's; the roof inputs stay.
+      If WarOENORM And LastGenDaten.Zusatzoptionen <> "ÖNORM" Then
+        WindStandortIni()
+        SchneeStandortIni()
+        LastGenDaten.HuNN = 0
+        LastGenDaten.OrtIndex = 56897
+      End If
       EingabeIni()
       NaviAkualisieren()
       Call NavigationIni(0)
@@ -322,7 +331,7 @@ Public Class childBasis
           LastGenWindDaten.Dachform = BackupDachform
         Else
 
-          LastGenWindDaten.Dachform = LastGenWindDaten.Dachform + 10
+          LastGenWindDaten.Dachform = BackupDachform + 10
 
           If LastGenWindDaten.Dachform < 14 Then LastGenWindDaten.Dachform = 14
           If LastGenWindDaten.Dachform > 17 Then LastGenWindDaten.Dachform = 17

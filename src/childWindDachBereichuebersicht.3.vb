@@ -49,6 +49,7 @@ Partial Public Class childWindDachBereichuebersicht
         dlg.Init(True)
         ' The tabs are rebuilt only when the dialog is confirmed with OK.
         If dlg.ShowDialog() = DialogResult.OK Then TabIni()
+        dlg.Dispose()
     End Sub
 
     Private Overloads Sub panGraphics_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
@@ -93,6 +94,12 @@ Partial Public Class childWindDachBereichuebersicht
             Else
                 start_Index = toPaint
                 end_Index = toPaint
+            End If
+
+            ' Canopy and free-standing roofs draw their own zones instead of the four directions.
+            If LastGenWind.Sonderfall_Dachform Then
+                SonderBereicheZeichnen()
+                end_Index = start_Index - 1
             End If
 
             'Den Boden immer zuerst zeichnen
@@ -299,14 +306,14 @@ Partial Public Class childWindDachBereichuebersicht
 
             If dachArt = 2 Then
                 ' Without a spacing along L, the eave labels are drawn vertically to the right of
-                ' G field 2 and the left of G field 0. Otherwise they go above G field 1 and below
-                ' G field 3.
+                ' G field 2 and the left of G field 0. Otherwise they go above and below the
+                ' building, where G fields 1 and 3 lie (a canopy has no G field).
                 If WindsogDachGrafikParameter.Abstand_L = 0 Then
                     drawFeldBeschriftung(New PointF(getBounds(field_G(2)).Right + g.MeasureString(Txt_hoheTraufe, besFont).Height * 0.7, getMidPointF(field_G(0)).Y), Txt_hoheTraufe, True)
                     drawFeldBeschriftung(New PointF(getBounds(field_G(0)).Left - g.MeasureString(Txt_niedrigeTraufe, besFont).Height * 0.7, getMidPointF(field_G(0)).Y), Txt_niedrigeTraufe, True)
                 Else
-                    drawFeldBeschriftung(New PointF(getMidPointF(field_G(1)).X, getBounds(field_G(1)).Top - g.MeasureString(Txt_hoheTraufe, besFont).Height * 0.7), Txt_hoheTraufe)
-                    drawFeldBeschriftung(New PointF(getMidPointF(field_G(3)).X, getBounds(field_G(3)).Bottom + g.MeasureString(Txt_niedrigeTraufe, besFont).Height * 0.7), Txt_niedrigeTraufe)
+                    drawFeldBeschriftung(New PointF(getMidPointF(gebRect).X, getBounds(gebRect).Top - g.MeasureString(Txt_hoheTraufe, besFont).Height * 0.7), Txt_hoheTraufe)
+                    drawFeldBeschriftung(New PointF(getMidPointF(gebRect).X, getBounds(gebRect).Bottom + g.MeasureString(Txt_niedrigeTraufe, besFont).Height * 0.7), Txt_niedrigeTraufe)
                 End If
             End If
 

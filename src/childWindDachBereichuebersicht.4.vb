@@ -164,6 +164,11 @@ Partial Public Class childWindDachBereichuebersicht
         Dim h As Single = WindsogDachGrafikParameter.Geb_H
         Dim Abstand_B As Single = WindsogDachGrafikParameter.Abstand_B
         Dim Abstand_L As Single = WindsogDachGrafikParameter.Abstand_L
+        ' Das Vordach hat seinen eigenen Grundriss b1 x d1.
+        If LastGenWind.Sonderfall_Dachform And LastGenWind.Backup_Dachform = 8 Then
+            B = LastGenWindDaten.BF
+            L = LastGenWindDaten.LF
+        End If
 
         massstab = Math.Min((panGraphics.ClientSize.Width - 2 * Rand) / B, (panGraphics.ClientSize.Height - 2 * Rand) / L)
         start_X = (panGraphics.ClientSize.Width - B * massstab) / 2
@@ -182,6 +187,24 @@ Partial Public Class childWindDachBereichuebersicht
             Else
                 gebFirst.AddLine(0, Abstand_L * massstab, B * massstab, Abstand_L * massstab)
             End If
+        End If
+
+        If LastGenWind.Sonderfall_Dachform Then
+            ' Vordach und freistehendes Dach: die Bereiche des Ausdrucks, in jeder Richtung gleich;
+            ' die Umrisse liefern die Bemaßung der Überlagerung.
+            Dim Felder()() As GraphicsPath = {field_Fh, field_Ft, field_G, field_H, field_I, field_J}
+            Dim Bez() As String = {field_Fh_Bez(0), field_Ft_Bez(0), field_G_Bez(0), field_H_Bez(0), field_I_Bez(0), field_J_Bez(0)}
+            For Each z As KeyValuePair(Of Integer, RectangleF) In SonderDachBereiche(CInt(LastGenWind.Backup_Dachform), B, L, Bez)
+                For i As Integer = 0 To 3
+                    Rechteck(Felder(z.Key)(i), 0, 0, z.Value.Left, z.Value.Top, z.Value.Right, z.Value.Bottom)
+                Next
+            Next
+            For i As Integer = 0 To 3
+                field_G_Box(i) = CType(field_G(i).Clone(), GraphicsPath)
+                field_Fh_Box(i) = CType(field_H(i).Clone(), GraphicsPath)
+                field_Ft_Box(i) = CType(field_J(i).Clone(), GraphicsPath)
+            Next
+            Exit Sub
         End If
 
         For i As Integer = 0 To 3
@@ -290,9 +313,11 @@ Partial Public Class childWindDachBereichuebersicht
 
     ''' <summary>
     ''' Dreht die Bereiche der Richtung i um i * 90° (im Uhrzeigersinn) um die Grundrissmitte:
-    ''' aus "von links" wird "von oben", "von rechts" und "von unten".
+    ''' aus "von links" wird "von oben", "von rechts" und "von unten". Die Bereiche von Vordach
+    ''' und freistehendem Dach liegen schon richtig.
     ''' </summary>
     Private Sub rotWindrichtungen()
+        If LastGenWind.Sonderfall_Dachform Then Exit Sub
         Dim mitte As PointF = getMidPointF(gebRect)
         For i As Integer = 1 To 3
             Dim m As New Matrix
@@ -448,6 +473,29 @@ Partial Public Class childWindDachBereichuebersicht
         If bez.StartsWith("J") Then Return brushJ
         Return brushField(0)
     End Function
+
+    ''' <summary>
+    ''' Vordach und freistehendes Dach: die Bereiche der Richtung 0 (in allen Richtungen gleich),
+    ''' schraffiert und umrandet, die Bezeichnung in der Mitte des größten Teils.
+    ''' </summary>
+    Private Sub SonderBereicheZeichnen()
+        Dim Pfade() As GraphicsPath = {field_Fh(0), field_Ft(0), field_G(0), field_H(0), field_I(0), field_J(0)}
+        Dim Pinsel() As Brush = {brushFh, brushFt, brushG, brushH, brushI, brushJ}
+        Dim Bez() As String = {field_Fh_Bez(0), field_Ft_Bez(0), field_G_Bez(0), field_H_Bez(0), field_I_Bez(0), field_J_Bez(0)}
+        For k As Integer = 0 To 5
+            If Pfade(k).PointCount = 0 Then Continue For
+            g.FillPath(Pinsel(k), Pfade(k))
+            g.DrawPath(New Pen(rahmen_Farbe), Pfade(k))
+            ' Jedes Rechteck ist ein Teilpfad.
+            Dim Teile As New GraphicsPathIterator(Pfade(k))
+            Dim Teil As New GraphicsPath
+            Dim Groesster As RectangleF = RectangleF.Empty
+            Do While Teile.NextSubpath(Teil, True) > 0
+                If Teil.GetBounds().Width * Teil.GetBounds().Height > Groesster.Width * Groesster.Height Then Groesster = Teil.GetBounds()
+            Loop
+            drawFeldBeschriftung(New PointF(Groesster.X + Groesster.Width / 2, Groesster.Y + Groesster.Height / 2), Bez(k))
+        Next
+    End Sub
 
     ''' <summary>True, wenn die G-Bereiche aller vier Richtungen gleich bezeichnet sind.</summary>
     Private Function sameG() As Boolean

@@ -196,6 +196,7 @@ Public Class dlgHardlock
         Drucken.Druckauftrag = "Hardlockinformation"
         Dialog = New dlgDrucken
         Dialog.ShowDialog(Me)
+        Dialog.Dispose()
     End Sub
 
 

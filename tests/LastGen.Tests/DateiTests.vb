@@ -185,4 +185,16 @@ Public Class DateiTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Neu_vergisst_die_Hoehe_des_vorigen_Projekts()
+        Testumgebung.Starten()
+        LastGenDaten.Zusatzoptionen = "ÖNORM"
+        LastGenDaten.HuNN = 1304
+        MDIMain.DefInstance.cmdNeu.PerformClick()
+        ' DIN EN, zone 2 at 0 m: the minimum 0.85 kN/m², not 7.15 at 1304 m.
+        SchneeBoden()
+        Assert.Equal(0, LastGenDaten.HuNN)
+        Assert.Equal(0.85, LastGenSchneeDaten(0).sk, 2)
+    End Sub
+
 End Class

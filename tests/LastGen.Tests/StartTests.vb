@@ -102,6 +102,36 @@ Public Class StartTests
         f.RadioHalle.Checked = True
         Assert.Equal(Frei - 10, CInt(LastGenWindDaten.Dachform))
         Assert.True(f.CheckWindWand.Enabled)
+        ' Vordach -> freistehend: the building's shape plus 10 again.
+        f.RadioVordach.Checked = True
+        f.RadioFreistehend.Checked = True
+        Assert.Equal(Frei, CInt(LastGenWindDaten.Dachform))
+    End Sub
+
+    <Fact>
+    Public Sub Normwechsel_von_OENORM_gibt_den_Standort_eines_neuen_Projekts()
+        Testumgebung.Starten()
+        Dim f As childBasis = Assert.IsType(Of childBasis)(MDIMain.DefInstance.ActiveMdiChild)
+        f.RadioÖNORM.Checked = True
+        ' What the Austrian site screen leaves: vb 28 m/s, category 3, zone 7 with its sk, 1304 m,
+        ' a row of the Austrian table.
+        LastGenWindDaten.Windzone = 28000 : LastGenWindDaten.Gelaendekategorie = 3
+        LastGenWindDaten.StaudruckVerfahrenVereinfacht = False
+        For i As Integer = 0 To 8
+            LastGenSchneeDaten(i).Zone = 7 : LastGenSchneeDaten(i).sk = 7.15
+        Next
+        LastGenDaten.HuNN = 1304 : LastGenDaten.OrtIndex = 5
+        LastGenWindDaten.DNG = 25 : LastGenSchneeDaten(0).DNG = 25
+
+        f.RadioDINEN.Checked = True
+        Assert.Equal("DIN EN", LastGenDaten.Zusatzoptionen)
+        Assert.Equal(0, LastGenDaten.HuNN) : Assert.Equal(56897, LastGenDaten.OrtIndex)
+        Assert.Equal(3, LastGenSchneeDaten(8).Zone) : Assert.Equal(0.85, LastGenSchneeDaten(8).sk, 2)
+        ' Zone 2 inland, simplified, h = 10 m.
+        StaudruckErmitteln()
+        Assert.Equal(0.65, LastGenWindDaten.Staudruck, 2)
+        ' The roof inputs stay.
+        Assert.Equal(25.0F, LastGenWindDaten.DNG) : Assert.Equal(25.0F, LastGenSchneeDaten(0).DNG)
     End Sub
 
 End Class

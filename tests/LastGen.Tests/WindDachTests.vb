@@ -112,6 +112,17 @@ Public Class WindDachTests
         ' Zones of a flat roof are always merged.
         Assert.False(f.CheckZusammenfassen.Enabled)
         Assert.True(MDIMain.DefInstance.cmdDrucken.Enabled)
+
+        ' A canopy b1 = 8 m, d1 = 10 m is drawn on its own plan as the printout draws it: B strips
+        ' e = min(b1/2, d1/4) = 2.5 m along both sides, A between, alike in every direction.
+        f = Zeigen(8, 0, 8, False)
+        Dim Plan As RectangleF = CType(Feld(f, "gebRect"), GraphicsPath).GetBounds()
+        Nah(8, Plan.Width / CSng(Feld(f, "massstab"))) : Nah(10, Plan.Height / CSng(Feld(f, "massstab")))
+        ZoneIst(f, "field_I", 0, 0, 0, 8, 10)
+        ZoneIst(f, "field_H", 3, 2.5, 0, 3, 10)
+        Assert.Equal(4, CType(Feld(f, "field_H"), GraphicsPath())(1).PointCount)
+        Assert.Equal(0, CType(Feld(f, "field_G"), GraphicsPath())(0).PointCount)
+        Assert.Equal(New String() {"Windbereich", "", "A", "B"}, Zeile(f, 1))
     End Sub
 
     <Fact>

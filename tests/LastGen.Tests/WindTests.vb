@@ -119,12 +119,24 @@ Public Class WindTests
         Dach("DIN", 14, 7.5)
         Nah(1.0, LastGenWindDaten.cpD_Dach(4)) : Nah(2.25, LastGenWindDaten.cpD_Dach(3))
 
-        ' Duopitch and trough: the free-standing table; a trough pitch counts as 0°.
+        ' Duopitch and trough, Table 7.7; suction at blockage 1 (the worse): +10° as tabulated, in
+        ' every direction; a trough at -12.5° between the -15° and -10° rows.
         Dach("DIN EN", 17, 10)
-        Nah(1.2, LastGenWindDaten.cpD_Dach(4)) : Nah(-2.7, LastGenWindDaten.cp10_DachWand(21))
         Assert.Equal(17, LastGenWindDaten.Dachform)
-        Dach("DIN EN", 16, -10)
-        Nah(0.5, LastGenWindDaten.cpD_Dach(4))
+        For i As Integer = 0 To 18 Step 6
+            Assert.Equal("B/C", LastGenWindDaten.BereichBez(i + 3)) : Assert.Equal("A", LastGenWindDaten.BereichBez(i + 4)) : Assert.Equal("D", LastGenWindDaten.BereichBez(i + 6))
+            Nah(0.7, LastGenWindDaten.cpD_Dach(i + 4)) : Nah(-1.3, LastGenWindDaten.cp1_DachWand(i + 4))
+            Nah(1.8, LastGenWindDaten.cpD_Dach(i + 3)) : Nah(-2.0, LastGenWindDaten.cp10_DachWand(i + 3))
+            Nah(0.4, LastGenWindDaten.cpD_Dach(i + 6)) : Nah(-1.8, LastGenWindDaten.cp10_DachWand(i + 6))
+        Next
+        Dach("DIN EN", 16, -12.5)
+        Nah(0.6, LastGenWindDaten.cpD_Dach(4)) : Nah(-1.6, LastGenWindDaten.cp10_DachWand(4))
+        Nah(1.45, LastGenWindDaten.cpD_Dach(3)) : Nah(-2.7, LastGenWindDaten.cp10_DachWand(3))
+        Nah(1.25, LastGenWindDaten.cpD_Dach(6)) : Nah(-0.6, LastGenWindDaten.cp10_DachWand(6))
+        ' Blockage 0 only (hp = 0, r = 0): the min row at 0.
+        LastGenWindDaten.r = 0
+        Dach("DIN EN", 16, -12.5)
+        Nah(-0.8, LastGenWindDaten.cp10_DachWand(4)) : Nah(-1.55, LastGenWindDaten.cp10_DachWand(3))
     End Sub
 
     <Fact>
