@@ -167,39 +167,8 @@ Partial Module LastGenWind
     ''' 90°, 0°, 90°, 0° becomes 0°, 90°, 0°, 90°.
     ''' </summary>
     Public Sub cpWert_SattelFirstParallelZuLangerSeite()
-        Dim i, j, jj As Integer
-        Dim a(24) As Single
-        Dim b(24) As Single
-        Dim cp(24) As Single
-        Dim BB(24) As String
-
         cpWert_SattelFirstParallelZuKurzerSeite()
-
-        For i = 1 To 4
-            Select Case i
-                Case 1
-                    jj = 4
-                Case 2
-                    jj = 1
-                Case 3
-                    jj = 2
-                Case 4
-                    jj = 1
-            End Select
-            For j = 1 To 6
-                cp(6 * (i - 1) + j) = LastGenWindDaten.cpD_Dach(6 * (jj - 1) + j)
-                a(6 * (i - 1) + j) = LastGenWindDaten.cp10_DachWand(6 * (jj - 1) + j)
-                b(6 * (i - 1) + j) = LastGenWindDaten.cp1_DachWand(6 * (jj - 1) + j)
-                BB(6 * (i - 1) + j) = LastGenWindDaten.BereichBez(6 * (jj - 1) + j)
-            Next j
-        Next i
-
-        For i = 1 To 24
-            LastGenWindDaten.cpD_Dach(i) = cp(i)
-            LastGenWindDaten.cp10_DachWand(i) = a(i)
-            LastGenWindDaten.cp1_DachWand(i) = b(i)
-            LastGenWindDaten.BereichBez(i) = BB(i)
-        Next
+        BloeckeFuerLangeSeiteUmordnen()
     End Sub
 
     ''' <summary>

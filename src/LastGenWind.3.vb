@@ -465,6 +465,16 @@ Partial Module LastGenWind
     ''' 2. Old block 3 is not used.
     ''' </summary>
     Public Sub cpWert_PultTraufeParallelZuLangerSeite()
+        ' This call must come first; the reorder below only permutes what it leaves in slots 1–24.
+        cpWert_PultTraufeParallelZuKurzerSeite()
+        BloeckeFuerLangeSeiteUmordnen()
+    End Sub
+
+    ''' <summary>
+    ''' The reorder of the long-side cases (mono-pitch and duopitch): new block 1 is old block 4,
+    ''' new blocks 2 and 4 are old block 1, new block 3 is old block 2.
+    ''' </summary>
+    Private Sub BloeckeFuerLangeSeiteUmordnen()
         Dim i, j As Integer
 
         'Hilfsvariable
@@ -477,9 +487,6 @@ Partial Module LastGenWind
         Dim b(24) As Single
         Dim cp(24) As Single
         Dim BB(24) As String
-
-        ' This call must come first; the reorder below only permutes what it leaves in slots 1–24.
-        cpWert_PultTraufeParallelZuKurzerSeite()
 
         For i = 1 To 4
             Select Case i
