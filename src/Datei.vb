@@ -481,6 +481,7 @@ Module Datei
         LastGenDaten.LastWand_Windsog = False
         LastGenDaten.OrtIndex = 56897
         LastGenDaten.HuNN = 0
+        LastGenDaten_Zusatzwerte_DaWa = New TypLastGen_Zusatzwerte_DaWa
         LastGenDaten.DruckOptionen.Ueberschrift = "Lastzusammenstellung Pos. 1"
         LastGenDaten.DruckOptionen.KommentAnfangDrucken = False
         LastGenDaten.DruckOptionen.KommentAnfangNZeilen = 0

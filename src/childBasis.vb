@@ -235,6 +235,7 @@ Public Class childBasis
   Private Sub txtProjekt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtProjekt.TextChanged
     If IniModus = False Then
       LastGenDaten.Projekt = txtProjekt.Text
+      DateiGeaendert = True
     End If
   End Sub
 
@@ -295,7 +296,9 @@ Public Class childBasis
         SchneeStandortIni()
         LastGenDaten.HuNN = 0
         LastGenDaten.OrtIndex = 56897
+        LastGenDaten_Zusatzwerte_DaWa = New TypLastGen_Zusatzwerte_DaWa
       End If
+      DateiGeaendert = True
       EingabeIni()
       NaviAkualisieren()
       Call NavigationIni(0)
@@ -346,6 +349,7 @@ Public Class childBasis
         LastGenWindDaten.Dachform = 8
 
       End If
+      DateiGeaendert = True
 
       ' Re-syncs the radio buttons and the wall wind checkbox with the new Dachform.
       EingabeIni()

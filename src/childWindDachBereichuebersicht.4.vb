@@ -483,7 +483,8 @@ Partial Public Class childWindDachBereichuebersicht
         Dim Pinsel() As Brush = {brushFh, brushFt, brushG, brushH, brushI, brushJ}
         Dim Bez() As String = {field_Fh_Bez(0), field_Ft_Bez(0), field_G_Bez(0), field_H_Bez(0), field_I_Bez(0), field_J_Bez(0)}
         For k As Integer = 0 To 5
-            If Pfade(k).PointCount = 0 Then Continue For
+            ' Before the first timer tick a new screen has no paths yet.
+            If Pfade(k) Is Nothing OrElse Pfade(k).PointCount = 0 Then Continue For
             g.FillPath(Pinsel(k), Pfade(k))
             g.DrawPath(New Pen(rahmen_Farbe), Pfade(k))
             ' Jedes Rechteck ist ein Teilpfad.

@@ -190,11 +190,19 @@ Public Class DateiTests
         Testumgebung.Starten()
         LastGenDaten.Zusatzoptionen = "ÖNORM"
         LastGenDaten.HuNN = 1304
+        LastGenDaten_Zusatzwerte_DaWa.Standort_InfoString = "Graz"
         MDIMain.DefInstance.cmdNeu.PerformClick()
         ' DIN EN, zone 2 at 0 m: the minimum 0.85 kN/m², not 7.15 at 1304 m.
         SchneeBoden()
         Assert.Equal(0, LastGenDaten.HuNN)
         Assert.Equal(0.85, LastGenSchneeDaten(0).sk, 2)
+        ' Under ÖNORM the report's site line is empty again, as at start.
+        LastGenDaten.Zusatzoptionen = "ÖNORM"
+        Assert.True(String.IsNullOrEmpty(GeodatenAccess.GeoDatenInfoStr(LastGenDaten.OrtIndex)))
+        ' Only the project name changes: "Neu" and closing ask to save it.
+        Assert.False(DateiGeaendert)
+        Assert.IsType(Of childBasis)(MDIMain.DefInstance.ActiveMdiChild).txtProjekt.Text = "Halle 2"
+        Assert.True(DateiGeaendert)
     End Sub
 
 End Class

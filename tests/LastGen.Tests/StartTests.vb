@@ -93,7 +93,9 @@ Public Class StartTests
 
         ' Gebäude -> freistehend -> Vordach -> Gebäude: the building gets the free-standing shape
         ' back, less 10.
+        DateiGeaendert = False
         f.RadioFreistehend.Checked = True
+        Assert.True(DateiGeaendert)
         Dim Frei As Integer = CInt(LastGenWindDaten.Dachform)
         Assert.InRange(Frei, 14, 17)
         f.RadioVordach.Checked = True
@@ -121,9 +123,12 @@ Public Class StartTests
             LastGenSchneeDaten(i).Zone = 7 : LastGenSchneeDaten(i).sk = 7.15
         Next
         LastGenDaten.HuNN = 1304 : LastGenDaten.OrtIndex = 5
+        LastGenDaten_Zusatzwerte_DaWa.Standort_InfoString = "Wien"
         LastGenWindDaten.DNG = 25 : LastGenSchneeDaten(0).DNG = 25
+        DateiGeaendert = False
 
         f.RadioDINEN.Checked = True
+        Assert.True(DateiGeaendert)
         Assert.Equal("DIN EN", LastGenDaten.Zusatzoptionen)
         Assert.Equal(0, LastGenDaten.HuNN) : Assert.Equal(56897, LastGenDaten.OrtIndex)
         Assert.Equal(3, LastGenSchneeDaten(8).Zone) : Assert.Equal(0.85, LastGenSchneeDaten(8).sk, 2)
@@ -132,6 +137,9 @@ Public Class StartTests
         Assert.Equal(0.65, LastGenWindDaten.Staudruck, 2)
         ' The roof inputs stay.
         Assert.Equal(25.0F, LastGenWindDaten.DNG) : Assert.Equal(25.0F, LastGenSchneeDaten(0).DNG)
+        ' Back to ÖNORM: the old Austrian place is not printed.
+        f.RadioÖNORM.Checked = True
+        Assert.True(String.IsNullOrEmpty(GeodatenAccess.GeoDatenInfoStr(LastGenDaten.OrtIndex)))
     End Sub
 
 End Class

@@ -123,6 +123,17 @@ Public Class WindDachTests
         Assert.Equal(4, CType(Feld(f, "field_H"), GraphicsPath())(1).PointCount)
         Assert.Equal(0, CType(Feld(f, "field_G"), GraphicsPath())(0).PointCount)
         Assert.Equal(New String() {"Windbereich", "", "A", "B"}, Zeile(f, 1))
+
+        ' The next visit makes a new screen that paints before its first tick, with the canopy's
+        ' Sonderfall_Dachform still set: it draws nothing yet, and the plan comes after the tick.
+        musrNavigation.markiert = 3
+        NaviPerButton(1, False)
+        Dim Neu As childWindDachBereichuebersicht = Assert.IsType(Of childWindDachBereichuebersicht)(MDIMain.DefInstance.ActiveMdiChild)
+        Assert.NotSame(f, Neu)
+        Assert.True(Neu.Timer1.Enabled)
+        Neu.panGraphics.DrawToBitmap(New Bitmap(100, 100), New Rectangle(0, 0, 100, 100))
+        Warten(Neu)
+        ZoneIst(Neu, "field_H", 3, 2.5, 0, 3, 10)
     End Sub
 
     <Fact>
