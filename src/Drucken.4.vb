@@ -197,6 +197,22 @@ Partial Module Drucken
         Y = Y + GrafikHoehe * ZeilenHoehe
     End Sub
 
+    ''' <summary>
+    ''' Fits the plan GebB x GebL (m) into X0..X0 + Breite and Hoehe below Y, RandX and RandY from
+    ''' the edges, centred across: sets PlanMassstab, PlanX0 and PlanY0 and gives the plan's size
+    ''' on the page in PlanB and PlanL. False when no plan fits.
+    ''' </summary>
+    Private Function PlanEinpassen(ByVal X0 As Single, ByVal Breite As Single, ByVal Hoehe As Single, ByVal RandX As Single, ByVal RandY As Single, _
+                                   ByVal GebB As Single, ByVal GebL As Single, ByRef PlanB As Single, ByRef PlanL As Single) As Boolean
+        PlanMassstab = Math.Min((Breite - 2 * RandX) / GebB, (Hoehe - 2 * RandY) / GebL)
+        If PlanMassstab <= 0 Then Return False
+        PlanB = GebB * PlanMassstab
+        PlanL = GebL * PlanMassstab
+        PlanX0 = X0 + (Breite - PlanB) / 2
+        PlanY0 = Y + RandY
+        Return True
+    End Function
+
     Private Sub DachGrafikZeichnen(ByVal Hoehe As Single, ByVal X0 As Single, ByVal Breite As Single, ByVal Typ As Integer)
         Dim Bez(,) As String
         Dim OZ(,) As Integer
@@ -229,12 +245,7 @@ Partial Module Drucken
         End If
         If GebB <= 0 Or GebL <= 0 Then Exit Sub
 
-        PlanMassstab = Math.Min((Breite - 2 * Rand) / GebB, (Hoehe - 2 * Rand) / GebL)
-        If PlanMassstab <= 0 Then Exit Sub
-        PlanB = GebB * PlanMassstab
-        PlanL = GebL * PlanMassstab
-        PlanX0 = X0 + (Breite - PlanB) / 2
-        PlanY0 = Y + Rand
+        If Not PlanEinpassen(X0, Breite, Hoehe, Rand, Rand, GebB, GebL, PlanB, PlanL) Then Exit Sub
 
         If LastGenWind.Sonderfall_Dachform Then
             SonderDachZonen(Zonen, Dachform, GebB, GebL, Bez, OZ)
@@ -545,12 +556,7 @@ Partial Module Drucken
         Next
         RandX = Band + Textbreite + 2.2F * ZeilenHoehe
         RandY = Band + 2.8F * ZeilenHoehe
-        PlanMassstab = Math.Min((Breite - 2 * RandX) / GebB, (Hoehe - 2 * RandY) / GebL)
-        If PlanMassstab <= 0 Then Exit Sub
-        PlanB = GebB * PlanMassstab
-        PlanL = GebL * PlanMassstab
-        PlanX0 = X0 + (Breite - PlanB) / 2
-        PlanY0 = Y + RandY
+        If Not PlanEinpassen(X0, Breite, Hoehe, RandX, RandY, GebB, GebL, PlanB, PlanL) Then Exit Sub
 
         Select Case Typ
             Case 0
