@@ -136,7 +136,7 @@ Module Datei
     Public Dateilesen_nach_NeuStart As Boolean = True
     ''' <summary>
     ''' Returns True when the caller may go on (nothing changed, the user chose No, or Yes after
-    ''' saving) and False when the user chose Cancel.
+    ''' saving) and False when the user chose Cancel or the save did not happen.
     ''' </summary>
     Public Function DatenSichernAbfrage() As Boolean
         If DateiGeaendert = False Then
@@ -150,7 +150,7 @@ Module Datei
                 Return True
             Case DialogResult.Yes
                 Call DateiSpeichern()
-                Return True
+                Return Not DateiGeaendert
         End Select
     End Function
 
@@ -254,6 +254,7 @@ Module Datei
             Dim Prüffähig_Zeile As String = IIf(LastGenFreischaltungen.Schalter(eFreischaltung.SoftwarePrüffähig), " (PRÜFFÄHIG)", "")
             MDIMain.DefInstance.Text = "LastGen V.3.9.0 (04/2024)" & Prüffähig_Zeile & " [" & MDIMain.DefInstance.DateiKurzpfad(c) & "]"
         Catch ex As Exception
+            FileClose(DateiNr)
             ' Any failure resets the program to an empty project, so values from a partly read
             ' file do not stay in the globals.
             Call DatenReset()
@@ -363,6 +364,7 @@ Module Datei
             Dim Prüffähig_Zeile As String = IIf(LastGenFreischaltungen.Schalter(eFreischaltung.SoftwarePrüffähig), " (PRÜFFÄHIG)", "")
             MDIMain.DefInstance.Text = "LastGen V.3.9.0 (04/2024)" & Prüffähig_Zeile & " [" & MDIMain.DefInstance.DateiKurzpfad(c) & "]"
         Catch ex As Exception
+            FileClose(DateiNr)
             Call DatenReset()
             MsgBox("Fehler beim Öffnen der Datei! " & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Datei Öffnen")
         End Try
@@ -381,6 +383,7 @@ Module Datei
         If c = "" Then
             Call DateiSpeichernUnter()
         Else
+          Try
             DateiNr = FreeFile()  'nächste freie Dateinummer ermitteln
             FileOpen(DateiNr, c, OpenMode.Binary)
 
@@ -410,6 +413,12 @@ Module Datei
             End If
 
             DateiGeaendert = False
+          Catch ex As Exception
+            ' The file is closed and the height made positive again; DateiGeaendert stays set.
+            FileClose(DateiNr)
+            If AlpineRegionAbgewaehlt And LastGenDaten.HuNN < 0 Then LastGenDaten.HuNN = LastGenDaten.HuNN * -1
+            MsgBox("Fehler beim Speichern der Datei!", MsgBoxStyle.Critical, "Datei Speichern")
+          End Try
         End If
     End Sub
 
@@ -452,6 +461,8 @@ Module Datei
             Dim Prüffähig_Zeile As String = IIf(LastGenFreischaltungen.Schalter(eFreischaltung.SoftwarePrüffähig), " (PRÜFFÄHIG)", "")
             MDIMain.DefInstance.Text = "LastGen V.3.9.0 (04/2024)" & Prüffähig_Zeile & " [" & MDIMain.DefInstance.DateiKurzpfad(c) & "]"
         Catch ex As Exception
+            FileClose(DateiNr)
+            If AlpineRegionAbgewaehlt And LastGenDaten.HuNN < 0 Then LastGenDaten.HuNN = LastGenDaten.HuNN * -1
             ' Clearing c makes the next plain save ask for a path again instead of retrying the
             ' one that failed.
             c = ""
@@ -618,6 +629,7 @@ Module Datei
             FileGet(Dateinr, GeoDatAT)
             FileClose(Dateinr)
         Catch ex As Exception
+            FileClose(Dateinr)
         End Try
     End Sub
 

@@ -21,7 +21,7 @@ Partial Module Drucken
         'Zeichen am Anfang von prinzipiell leeren Zellen
         For Spalte As Integer = 1 To strTabelle.nSpalten
             For Zeile As Integer = 1 To strTabelle.nZeilen
-                strTabelle.Inhalt(Zeile, 1) = ";-("
+                strTabelle.Inhalt(Zeile, Spalte) = ";-("
             Next Zeile
         Next Spalte
     End Sub
@@ -105,7 +105,7 @@ Partial Module Drucken
                 EinzugLinks = EinzugLinks + strTabelle.Spaltenbreite(Spalte)
             End If
             'Nur wenn auf dieser Seite
-            If (AktSeite = SeitenNr) Then g.DrawLine(New Pen(Color.Black), EinzugLinks, SkalY, EinzugLinks, yuu)
+            If (AktSeite = SeitenNr) Then g.DrawLine(Pens.Black, EinzugLinks, SkalY, EinzugLinks, yuu)
         Next
 
         EinzugLinks = SkalEL
@@ -174,6 +174,7 @@ Partial Module Drucken
         Optional ByVal Einzeilig As Boolean = False) _
     As Single
         Dim i, j, k, m As Integer
+        Dim Neustarts As Integer
         Dim iWO, iWU As Integer
         Dim strNeu As String = strText
         Dim sx, sx_alt, sx_neu As Single ' position
@@ -439,8 +440,8 @@ L30:    'Suche letzter Text der in Zeile passt
         ' whole segment moves to the next line.
         If m = 1 Then       'einzeilig
             rndx(i - 1) = True
-            j = j + 1
-            If j = 1000 Then
+            Neustarts += 1
+            If Neustarts = 1000 Then
                 MessageBox.Show("Sub SmartPrint: Text zu lang!")
                 GoTo AusgangK
             End If
@@ -546,6 +547,7 @@ AusgangK:
         ' bitmap gives 76 wide.
         iRelationsbreite = iRelationsHoehe * pic.Width / pic.Height
         g.DrawImage(pic, X, Y, iRelationsbreite, iRelationsHoehe)
+        pic.Dispose()
         ' Position des Ausdrucktextes definieren
         LayoutRechteck = New System.Drawing.RectangleF(Druckbereich.X, Convert.ToInt32(Druckbereich.Y + (ZeilenHoehe * 2)), Druckbereich.Width, Convert.ToInt32(ZeilenHoehe))
 
@@ -586,6 +588,7 @@ AusgangK:
         RelationsHoehe = CInt(ZeilenHoehe * 1.9)
         Relationsbreite = RelationsHoehe * pic.Width / pic.Height
         g.DrawImage(pic, X, Y, Relationsbreite, RelationsHoehe)
+        pic.Dispose()
         ' Position des Ausdrucktextes definieren
         LayoutRechteck = New RectangleF(Druckbereich.X, Convert.ToInt32(Druckbereich.Y), Druckbereich.Width, Convert.ToInt32(ZeilenHoehe))
         ' Hardlockinfo Projektinfo

@@ -123,6 +123,7 @@ Partial Module Drucken
             RelationsHoehe = CInt(ZeilenHoehe * 1.9)
             Relationsbreite = RelationsHoehe * pic.Width / pic.Height
             g.DrawImage(pic, Druckbereich.X, Druckbereich.Y, Relationsbreite, RelationsHoehe)
+            pic.Dispose()
             ' Projekt
             LayoutRechteck = New RectangleF(Druckbereich.X, Convert.ToInt32(Druckbereich.Y + ZeilenHoehe), Druckbereich.Width, Convert.ToInt32(ZeilenHoehe))
             sf.Alignment = StringAlignment.Center

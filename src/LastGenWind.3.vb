@@ -98,14 +98,14 @@ Partial Module LastGenWind
             LastGenWindDaten.cp10_DachWand(2) = LastGenWindDaten.cp10_DachWand(1)
             LastGenWindDaten.cp10_DachWand(3) = InPol(0.025, -1.1, 0.05, -0.9, hp_h)
             LastGenWindDaten.cp10_DachWand(4) = -0.7
-            LastGenWindDaten.cp10_DachWand(5) = -0.6
+            LastGenWindDaten.cp10_DachWand(5) = -0.2
             LastGenWindDaten.cp10_DachWand(6) = LastGenWindDaten.cp10_DachWand(5)
 
             LastGenWindDaten.cp1_DachWand(1) = InPol(0.025, -2.2, 0.05, -2.0, hp_h)
             LastGenWindDaten.cp1_DachWand(2) = LastGenWindDaten.cp1_DachWand(1)
             LastGenWindDaten.cp1_DachWand(3) = InPol(0.025, -1.8, 0.05, -1.6, hp_h)
             LastGenWindDaten.cp1_DachWand(4) = -1.2
-            LastGenWindDaten.cp1_DachWand(5) = -0.2
+            LastGenWindDaten.cp1_DachWand(5) = -0.6
             LastGenWindDaten.cp1_DachWand(6) = LastGenWindDaten.cp1_DachWand(5)
             '-------------------------------------------------------------------------------------------
         Else
@@ -115,14 +115,14 @@ Partial Module LastGenWind
             LastGenWindDaten.cp10_DachWand(2) = LastGenWindDaten.cp10_DachWand(1)
             LastGenWindDaten.cp10_DachWand(3) = InPol(0.05, -0.9, 0.1, -0.8, hp_h)
             LastGenWindDaten.cp10_DachWand(4) = -0.7
-            LastGenWindDaten.cp10_DachWand(5) = -0.6
+            LastGenWindDaten.cp10_DachWand(5) = -0.2
             LastGenWindDaten.cp10_DachWand(6) = LastGenWindDaten.cp10_DachWand(5)
 
             LastGenWindDaten.cp1_DachWand(1) = InPol(0.05, -2.0, 0.1, -1.8, hp_h)
             LastGenWindDaten.cp1_DachWand(2) = LastGenWindDaten.cp1_DachWand(1)
             LastGenWindDaten.cp1_DachWand(3) = InPol(0.05, -1.6, 0.1, -1.4, hp_h)
             LastGenWindDaten.cp1_DachWand(4) = -1.2
-            LastGenWindDaten.cp1_DachWand(5) = -0.2
+            LastGenWindDaten.cp1_DachWand(5) = -0.6
             LastGenWindDaten.cp1_DachWand(6) = LastGenWindDaten.cp1_DachWand(5)
             '-------------------------------------------------------------------------------------------
         End If

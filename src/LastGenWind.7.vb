@@ -309,13 +309,15 @@ Partial Module LastGenWind
             LastGenWindDaten.cpD_Dach(11) = tmp
             ' The mirror loops run again because the first copy to entries 13 to 24 happened
             ' before merging. Without them the second roof half would keep the unmerged
-            ' coefficients and the ".90"/".0" labels.
+            ' coefficients, pressures and the ".90"/".0" labels.
             For ind = 1 To 6
+                LastGenWindDaten.cpD_Dach(12 + ind) = LastGenWindDaten.cpD_Dach(ind)
                 LastGenWindDaten.cp10_DachWand(12 + ind) = LastGenWindDaten.cp10_DachWand(ind)
                 LastGenWindDaten.cp1_DachWand(12 + ind) = LastGenWindDaten.cp1_DachWand(ind)
                 LastGenWindDaten.BereichBez(12 + ind) = LastGenWindDaten.BereichBez(ind)
             Next ind
             For iind = 1 To 6
+                LastGenWindDaten.cpD_Dach(18 + iind) = LastGenWindDaten.cpD_Dach(6 + iind)
                 LastGenWindDaten.cp10_DachWand(18 + iind) = LastGenWindDaten.cp10_DachWand(6 + iind)
                 LastGenWindDaten.cp1_DachWand(18 + iind) = LastGenWindDaten.cp1_DachWand(6 + iind)
                 LastGenWindDaten.BereichBez(18 + iind) = LastGenWindDaten.BereichBez(6 + iind)

@@ -429,14 +429,16 @@ Dim J As Integer
       LastGenWindDaten.cpD_Dach(6) = i
       LastGenWindDaten.cpD_Dach(11) = i
 
-      ' The mirror blocks 13 to 24 are rebuilt after merging, so their suction values and labels
-      ' match the merged slots 1 to 12.
+      ' The mirror blocks 13 to 24 are rebuilt after merging, so their suction and pressure values
+      ' and labels match the merged slots 1 to 12.
       For J = 1 To 6
+         LastGenWindDaten.cpD_Dach(12 + J) = LastGenWindDaten.cpD_Dach(J)
          LastGenWindDaten.cp10_DachWand(12 + J) = LastGenWindDaten.cp10_DachWand(J)
          LastGenWindDaten.cp1_DachWand(12 + J) = LastGenWindDaten.cp1_DachWand(J)
          LastGenWindDaten.BereichBez(12 + J) = LastGenWindDaten.BereichBez(J)
       Next
       For J = 1 To 6
+         LastGenWindDaten.cpD_Dach(18 + J) = LastGenWindDaten.cpD_Dach(6 + J)
          LastGenWindDaten.cp10_DachWand(18 + J) = LastGenWindDaten.cp10_DachWand(6 + J)
          LastGenWindDaten.cp1_DachWand(18 + J) = LastGenWindDaten.cp1_DachWand(6 + J)
          LastGenWindDaten.BereichBez(18 + J) = LastGenWindDaten.BereichBez(6 + J)

@@ -254,14 +254,21 @@ Weiter1:
         Dim cpe_tmp_tmp As Single
         Dim cpe_top1 As Single
         Dim cpe_top2 As Single
+        Static Wiederholung As Boolean
         Try
             If Datei.LastGenDaten.Zusatzoptionen = "ÖNORM" Then
                 cpWert_Wand_ÖNORM()
             Else
                 cpWert_Wand_DIN1055()
             End If
-        Catch ex As Exception
-            cpWerteErmitteln(True)
+        Catch ex As Exception When Not Wiederholung
+            ' One new attempt; an error that persists goes on to the caller.
+            Wiederholung = True
+            Try
+                cpWerteErmitteln(True)
+            Finally
+                Wiederholung = False
+            End Try
         End Try
 
         ' This runs after the wall routine, so for these two options it overrides cpi. Option 4

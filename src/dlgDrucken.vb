@@ -37,9 +37,8 @@ Public Class dlgDrucken
                     '=====================================
                     'Drucken vom Windows-Druckdialog
                     '=====================================
-                    VorschauModus = True
-                    PrintPreviewDialog1.WindowState = FormWindowState.Maximized
-                    PrintPreviewDialog1.ShowDialog()
+                    ' VorschauModus stays False, so EndPrint closes this form after the print.
+                    PrintDocument1.Print()
                 Else
                     '=====================================
                     'Drucken vom Windows-Printpreview

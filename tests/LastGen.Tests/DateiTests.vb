@@ -203,6 +203,12 @@ Public Class DateiTests
         Assert.False(DateiGeaendert)
         Assert.IsType(Of childBasis)(MDIMain.DefInstance.ActiveMdiChild).txtProjekt.Text = "Halle 2"
         Assert.True(DateiGeaendert)
+        ' "Yes", but the project's folder is gone: the error is shown and "Neu" keeps the project.
+        c = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"), "Halle.lgp")
+        Dim Meldungen As List(Of String) = MitMeldungen(Sub() MDIMain.DefInstance.cmdNeu.PerformClick(), DialogResult.Yes)
+        Assert.Equal({"Daten sichern", "Datei Speichern"}, Meldungen)
+        Assert.Equal("Halle 2", LastGenDaten.Projekt)
+        Assert.True(DateiGeaendert)
     End Sub
 
 End Class

@@ -114,6 +114,12 @@ Public Class PrintTests
             ' Die Folgeseite geht gleich unter dem Kopf weiter.
             Assert.True(Tinte(Liste(i + 1), New Rectangle(Rand.X, CInt(Rand.Y + 4 * zh), Rand.Width, CInt(zh))) > 0)
         Next
+
+        ' A word wider than the line cannot be broken: the report says so and goes on.
+        LastGenDaten.DruckOptionen.KommentAnfang(0) = New String("W"c, 200)
+        LastGenDaten.DruckOptionen.KommentAnfangNZeilen = 0
+        Assert.NotEmpty(MitMeldungen(Sub() Liste = Seiten()))
+        Assert.Single(Liste)
     End Sub
 
     <Fact>

@@ -52,6 +52,32 @@ Module Testumgebung
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Runs Aktion and answers each message box it shows with the next of the given results (then
+    ''' OK). Returns the captions of the answered boxes.
+    ''' </summary>
+    Public Function MitMeldungen(ByVal Aktion As Action, ByVal ParamArray Wahl() As DialogResult) As List(Of String)
+        Dim Titel As New List(Of String)
+        Dim Offen As New Queue(Of DialogResult)(Wahl)
+        Dim Uhr As New Timer With {.Interval = 100}
+        AddHandler Uhr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms
+                                     If f.Visible AndAlso f.GetType().Name = "MessageBoxForm" Then
+                                         Titel.Add(f.Text)
+                                         f.DialogResult = If(Offen.Count > 0, Offen.Dequeue(), DialogResult.OK)
+                                         Exit For
+                                     End If
+                                 Next
+                             End Sub
+        Uhr.Start()
+        Try
+            Aktion()
+        Finally
+            Uhr.Dispose()
+        End Try
+        Return Titel
+    End Function
+
     Private Sub Antwort_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Antwort.Tick
         For Each f As Form In Application.OpenForms
             Dim d As dlgDemo = TryCast(f, dlgDemo)

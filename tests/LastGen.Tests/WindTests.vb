@@ -34,6 +34,10 @@ Public Class WindTests
         Nah(-0.6, LastGenWindDaten.cp10_DachWand(5))
         Dach("ÖNORM", 1, 0)
         Nah(-0.2, LastGenWindDaten.cp10_DachWand(5))
+        ' Zone I keeps cp10 -0.2 and cp1 -0.6 past hp/h = 0.025.
+        LastGenWindDaten.hp = 0.5                              ' hp/h = 0.05
+        Dach("ÖNORM", 1, 0)
+        Nah(-0.2, LastGenWindDaten.cp10_DachWand(5)) : Nah(-0.6, LastGenWindDaten.cp1_DachWand(5))
     End Sub
 
     <Fact>
@@ -71,6 +75,18 @@ Public Class WindTests
         Nah(-0.9, LastGenWindDaten.cp10_DachWand(1))
         Assert.Equal("F.90", LastGenWindDaten.BereichBez(7))
         Nah(-1.3, LastGenWindDaten.cp10_DachWand(7))
+
+        ' Merged directions: the second roof half (13 to 24) repeats the merged pressures too.
+        For Each Norm As String In {"DIN EN", "DIN"}
+            Datei.LastGenDaten.Zusatzoptionen = Norm
+            LastGenWindDaten.Dachform = 6 : LastGenWindDaten.DNG = 30
+            LastGenWindDaten.Zusammenfassen = True
+            cpWerteErmitteln(False)
+            Assert.True(LastGenWindDaten.cpD_Dach(1) > 0)
+            For i As Integer = 1 To 12
+                Nah(LastGenWindDaten.cpD_Dach(i), LastGenWindDaten.cpD_Dach(12 + i))
+            Next
+        Next
     End Sub
 
     <Fact>
