@@ -217,10 +217,11 @@ Public Class childRegelschneelast
     Private Sub MibDNG_AfterKontrolle(ByVal Sender As System.Object, ByVal e As ActiveXInputBox.MIFInputBox.AfterKontrolleEventArgs) Handles MibDNG.AfterKontrolle
         If Not IniModus Then
             For i As Integer = 0 To 8
-                LastGenSchneeDaten(i).DNG = Me.MibDNG.Wert
+                ' The sign keeps the free-sliding option.
+                LastGenSchneeDaten(i).DNG = Me.MibDNG.Wert * If(LastGenSchneeDaten(i).DNG < 0, -1, 1)
                 ' Above 10° the German solar group is hidden, so the stored height is cleared to
-                ' match.
-                If LastGenSchneeDaten(i).DNG > 10 Then LastGenSchneeDaten_Zusatzwerte_DaWa(i).EN_hSolar = 0
+                ' match. The ÖNORM group shows at any pitch.
+                If Me.MibDNG.Wert > 10 And Datei.LastGenDaten.Zusatzoptionen <> "ÖNORM" Then LastGenSchneeDaten_Zusatzwerte_DaWa(i).EN_hSolar = 0
             Next
             Me.EingabeIni()
         End If
@@ -229,7 +230,7 @@ Public Class childRegelschneelast
     ''' Marks the file as changed on every edit. Storing the value is left to the AfterKontrolle
     ''' handlers.
     ''' </summary>
-    Private Sub Mib_EingabeGeaendert(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MibDNG.EingabeGeaendert, MIB_A0.EingabeGeaendert, MIB_A1.EingabeGeaendert, Mib_Bmin.EingabeGeaendert
+    Private Sub Mib_EingabeGeaendert(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MibDNG.EingabeGeaendert, MIB_A0.EingabeGeaendert, MIB_A1.EingabeGeaendert, Mib_Bmin.EingabeGeaendert, Mib_hSolar.EingabeGeaendert
         Datei.DateiGeaendert = True
     End Sub
     Private Sub MibA_AfterKontrolle(ByVal Sender As System.Object, ByVal e As ActiveXInputBox.MIFInputBox.AfterKontrolleEventArgs) Handles MIB_A0.AfterKontrolle, MIB_A1.AfterKontrolle
@@ -325,6 +326,7 @@ Public Class childRegelschneelast
                 LastGenSchneeDaten_Zusatzwerte_DaWa(i).EN_hSolar = 0
             Next
         End If
+        Datei.DateiGeaendert = True
         Me.EingabeIni()
     End Sub
 

@@ -208,7 +208,7 @@ Redo:
         Else
             If Not DemoModus Then 'normal
                 For i = 0 To 8
-                    LastGenSchneeDaten(i).Zone = 0
+                    LastGenSchneeDaten(i).Zone = LastGenSchneeDaten(0).Zone
                 Next i
                 If LastGenSchneeDaten(0).Zone = 0 Then
                     Mib_sk.Enabled = True

@@ -23,10 +23,8 @@ Public Class childVORLAGE
 #End Region
 
 #Region " Laden und Entladen "
-    ''' <summary>
-    ''' Without a call to MyBase.OnLoad, the Load event is never raised for this form.
-    ''' </summary>
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        MyBase.OnLoad(e)
     End Sub
 #End Region
 

@@ -203,15 +203,14 @@ Partial Public Class childWindDachBereichuebersicht
                             Case Else
                                 'Default
                                 .Text = ""
-                                If Zeile = LastGenWindDaten.nBereiche Then
+                                If iToPaint = CountSpalten Then
                                     ' This stretches the one separator cell from the end of the
                                     ' unit column to the right edge of the current value cell, so
                                     ' a thin bar spans the value cells. For example, lsLastCol is
                                     ' 248 (199 + 49). After three 60-pixel cells that overlap by
                                     ' one pixel, FeldBreite is 426, which gives a width of 178.
-                                    ' The cell is kept only for the zone whose index equals
-                                    ' nBereiche. Every other cell of this row is dropped through
-                                    ' DarfNichtAufbauen.
+                                    ' The cell is kept only for the last column. Every other
+                                    ' cell of this row is dropped through DarfNichtAufbauen.
                                     ctlNewLabel.Bounds = New Rectangle(New Point(lsLastCol, ls_posy), New Size(FeldBreite - lsLastCol, ZeilenHoehe))
                                     .Height = 4
 
@@ -411,7 +410,7 @@ Partial Public Class childWindDachBereichuebersicht
                             Case Else
                                 'Default
                                 .Text = ""
-                                If Zeile = LastGenWindDaten.nBereiche Then
+                                If iToPaint = CountSpalten Then
                                     ctlNewLabel.Bounds = New Rectangle(New Point(lsLastCol, ls_posy), New Size(FeldBreite - lsLastCol, ZeilenHoehe))
                                     .Height = 4
                                 Else

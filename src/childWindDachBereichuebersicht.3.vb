@@ -79,6 +79,8 @@ Partial Public Class childWindDachBereichuebersicht
             schriftSize = 6
         End If
 
+        If besFont IsNot Nothing Then besFont.Dispose()
+        If massFont IsNot Nothing Then massFont.Dispose()
         besFont = New Font("Arial", schriftSize, FontStyle.Bold)
         massFont = New Font("Arial", schriftSize, FontStyle.Regular)
 
@@ -371,6 +373,7 @@ Partial Public Class childWindDachBereichuebersicht
         If Not pPfeil.p_Direction Then
             besStringFormat = New StringFormat(StringFormatFlags.DirectionVertical)
             g.DrawString(pPfeil.p_Value.ToString("N2"), massFont, brushBemassungBeschriftung, New PointF(getMidPointF(pPfeil.p_Pfeil).X + offsetX, getMidPointF(pPfeil.p_Pfeil).Y - 12), besStringFormat)
+            besStringFormat.Dispose()
             If pPfeil.leftCap Then g.FillEllipse(New SolidBrush(pen_MassPfeil.Color), pPfeil.p_Pfeil.PathPoints(2).X - 2, pPfeil.p_Pfeil.PathPoints(2).Y - 2, 4, 4)
             If pPfeil.rightCap Then g.FillEllipse(New SolidBrush(pen_MassPfeil.Color), pPfeil.p_Pfeil.PathPoints(3).X - 2, pPfeil.p_Pfeil.PathPoints(3).Y - 2, 4, 4)
         Else

@@ -83,6 +83,7 @@ Partial Public Class childWindDachBereichuebersicht
 
         pen_System_Auflager_Dottet.DashStyle = Drawing2D.DashStyle.DashDot
         ' The pen's transform keeps the stroke width along x and squashes it to 5 % along y.
+        pen_System_Auflager_Dottet.ResetTransform()
         pen_System_Auflager_Dottet.ScaleTransform(1, 0.05)
 
         'Timer1 simuliert die Klick-Ini-Anforderung 

@@ -28,10 +28,13 @@ Partial Public Class childWindDachGeometrie
         If LastGenWindDaten.Dachform = 8 Then
             ' The canopy has no shape choice, so the selection panel is hidden and the picture,
             ' input fields and demo label move left by its width.
-            Me.PanelAuswahl.Visible = False
-            Me.PicDachform.Left -= Me.PanelAuswahl.Width
-            Me.PanelEingabe.Left -= Me.PanelAuswahl.Width
-            Me.LabelDEMO.Left -= Me.PanelAuswahl.Width
+            ' Only on the first activation; later ones find the controls moved already.
+            If IniModus Then
+                Me.PanelAuswahl.Visible = False
+                Me.PicDachform.Left -= Me.PanelAuswahl.Width
+                Me.PanelEingabe.Left -= Me.PanelAuswahl.Width
+                Me.LabelDEMO.Left -= Me.PanelAuswahl.Width
+            End If
         Else
             Me.PanelAuswahl.Visible = True
         End If

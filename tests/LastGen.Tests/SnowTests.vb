@@ -201,8 +201,11 @@ Public Class SnowTests
         Nah(0.85, f.MibSk.Wert)
 
         ' The user types 45° and leaves the box.
-        f.MibDNG.Text = "45"
-        GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.MibDNG, New Object() {EventArgs.Empty})
+        Dim Tippen = Sub(Box As ActiveXInputBox.MIFInputBox, Text As String)
+                         Box.Text = Text
+                         GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box, New Object() {EventArgs.Empty})
+                     End Sub
+        Tippen(f.MibDNG, "45")
         For i As Integer = 0 To 8
             Nah(45, LastGenSchneeDaten(i).DNG)
         Next
@@ -213,6 +216,23 @@ Public Class SnowTests
         f.CheckUnbAbr.Checked = False
         Nah(-45, LastGenSchneeDaten(0).DNG)
         Nah(0.8, f.MibMue1.Wert)
+        ' A new pitch keeps the choice.
+        Tippen(f.MibDNG, "40")
+        Nah(-40, LastGenSchneeDaten(0).DNG)
+        Assert.False(f.CheckUnbAbr.Checked)
+
+        ' Raised solar panels (up to 10°): the check and the height mark the project changed.
+        Tippen(f.MibDNG, "5")
+        DateiGeaendert = False
+        f.CheckSolar.Checked = True
+        Assert.True(DateiGeaendert)
+        DateiGeaendert = False
+        Tippen(f.Mib_hSolar, "1")
+        Assert.True(DateiGeaendert)
+        ' ÖNORM shows "Abwehen behindert" at any pitch: a steeper roof keeps it.
+        LastGenDaten.Zusatzoptionen = "ÖNORM"
+        Tippen(f.MibDNG, "20")
+        Assert.True(f.CheckSolar.Checked)
         f.Close()
     End Sub
 

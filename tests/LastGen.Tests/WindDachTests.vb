@@ -124,9 +124,16 @@ Public Class WindDachTests
         Assert.Equal(0, CType(Feld(f, "field_G"), GraphicsPath())(0).PointCount)
         Assert.Equal(New String() {"Windbereich", "", "A", "B"}, Zeile(f, 1))
 
+        ' The canopy's geometry screen hides the shape choice and moves the picture into its place
+        ' once, however often it is activated.
+        musrNavigation.markiert = 3
+        MDIMain.DefInstance.Anzeige()
+        Dim Geo As childWindDachGeometrie = Assert.IsType(Of childWindDachGeometrie)(MDIMain.DefInstance.ActiveMdiChild)
+        Geo.GetType().GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Geo, {EventArgs.Empty})
+        Assert.InRange(Geo.PicDachform.Left, 0, Geo.PanelAuswahl.Right \ 2)
+
         ' The next visit makes a new screen that paints before its first tick, with the canopy's
         ' Sonderfall_Dachform still set: it draws nothing yet, and the plan comes after the tick.
-        musrNavigation.markiert = 3
         NaviPerButton(1, False)
         Dim Neu As childWindDachBereichuebersicht = Assert.IsType(Of childWindDachBereichuebersicht)(MDIMain.DefInstance.ActiveMdiChild)
         Assert.NotSame(f, Neu)
