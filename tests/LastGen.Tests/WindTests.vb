@@ -1,4 +1,4 @@
-' Expected values are read from the tables the routines implement (LastGenWind.2 to .8) and from
+' Expected values are read from the tables the LastGenWind cp routines implement and from
 ' DIN EN 1991-1-4/NA Annex NA.B and ÖNORM B 1991-1-4 for q. BugfixVerstaerker shifts some
 ' coefficients by up to 8e-6, so values are compared to 1e-4.
 Public Class WindTests

@@ -39,7 +39,7 @@ Partial Module Drucken
         Dim SA_Traufe() As String
     End Structure
 
-    ' Drucken.2.vb imports the members of AusrichtungsTyp, and with them System.Enum's Format;
+    ' Drucken.Seite.vb imports the members of AusrichtungsTyp, and with them System.Enum's Format;
     ' this keeps Format(Wert, "0.00") at Visual Basic's Format inside the module.
     Private Function Format(ByVal Expression As Object, Optional ByVal Style As String = "") As String
         Return Microsoft.VisualBasic.Strings.Format(Expression, Style)
