@@ -177,7 +177,7 @@ Module Datei
                 FileGet(DateiNr, LastGenDaten)
             Catch ex As Exception 'anderes Datenformat (alt) lesen und bei 08 Format überführen
                 FileGet(DateiNr, LastGenDatenALT, 1)
-                Call LastGenDatenVersionUeberfueren08()
+                Call LastGenDatenVersionUeberfuehren08()
             End Try
 
             ' A negative stored height means the alpine region was deselected. The flag is taken
@@ -202,7 +202,7 @@ Module Datei
             If GeleseneDateiEnthaeltSchneedaten = False Then
                 Try
                     FileGet(DateiNr, Lastgenschneedaten08, 20000)
-                    Call SchneeVersionUeberfueren08()
+                    Call SchneeVersionUeberfuehren08()
                     GeleseneDateiEnthaeltSchneedaten = True
                 Catch ex As Exception
                 End Try
@@ -211,7 +211,7 @@ Module Datei
             If GeleseneDateiEnthaeltSchneedaten = False Then
                 Try
                     FileGet(DateiNr, LastGenSchneedaten07, 20000)
-                    Call SchneeVersionUeberfueren07()
+                    Call SchneeVersionUeberfuehren07()
                     GeleseneDateiEnthaeltSchneedaten = True
                 Catch ex As Exception
                 End Try
@@ -292,7 +292,7 @@ Module Datei
                 FileGet(DateiNr, LastGenDaten)
             Catch ex As Exception 'anderes Datenformat (alt) lesen und bei 08 Format überführen
                 FileGet(DateiNr, LastGenDatenALT, 1)
-                Call LastGenDatenVersionUeberfueren08()
+                Call LastGenDatenVersionUeberfuehren08()
             End Try
 
             AlpineRegionAbgewaehlt = LastGenDaten.HuNN < 0
@@ -314,7 +314,7 @@ Module Datei
             If GeleseneDateiEnthaeltSchneedaten = False Then
                 Try
                     FileGet(DateiNr, Lastgenschneedaten08, 20000)
-                    Call SchneeVersionUeberfueren08()
+                    Call SchneeVersionUeberfuehren08()
                     GeleseneDateiEnthaeltSchneedaten = True
                 Catch ex As Exception
                 End Try
@@ -323,7 +323,7 @@ Module Datei
             If GeleseneDateiEnthaeltSchneedaten = False Then
                 Try
                     FileGet(DateiNr, LastGenSchneedaten07, 20000)
-                    Call SchneeVersionUeberfueren07()
+                    Call SchneeVersionUeberfuehren07()
                     GeleseneDateiEnthaeltSchneedaten = True
                 Catch ex As Exception
                 End Try
@@ -508,7 +508,7 @@ Module Datei
         'Navigator initialisieren
         musrNavigation.markiert = 1
 
-        NaviAkualisieren()
+        NaviAktualisieren()
         NavigationIni(0)
         MDIMain.DefInstance.Anzeige()
 
@@ -519,7 +519,7 @@ Module Datei
     ''' Converts a 0.7 snow block into entry 0 of LastGenSchneeDaten. Fields that format does not
     ''' have get fixed defaults.
     ''' </summary>
-    Private Sub SchneeVersionUeberfueren07()
+    Private Sub SchneeVersionUeberfuehren07()
         Dim Index As Integer = 0
 
         LastGenSchneeDaten(Index).Zone = LastGenSchneedaten07.Zone
@@ -553,7 +553,7 @@ Module Datei
     ''' <summary>
     ''' Converts a 0.8 snow block into entry 0. Unlike 0.7, it already carries DNG1, DNG2 and Mue1.
     ''' </summary>
-    Private Sub SchneeVersionUeberfueren08()
+    Private Sub SchneeVersionUeberfuehren08()
         Dim Index As Integer = 0
 
         LastGenSchneeDaten(Index).Zone = Lastgenschneedaten08.Zone
@@ -586,7 +586,7 @@ Module Datei
     ''' Fills the current header from an old one. Zusatzoptionen is set to empty, not to the "DIN
     ''' EN" that DatenReset uses.
     ''' </summary>
-    Private Sub LastGenDatenVersionUeberfueren08()
+    Private Sub LastGenDatenVersionUeberfuehren08()
         LastGenDaten.Zusatzoptionen = ""
         LastGenDaten.Projekt = LastGenDatenALT.Projekt
         LastGenDaten.LastDach_EG = LastGenDatenALT.LastDach_EG
@@ -652,32 +652,32 @@ Module Datei
     ''' commas from splitting fields.
     ''' </summary>
     Private Function Erzeuge_CSV_String() As String
-        Dim InhalComma As String = ""
+        Dim CSVInhalt As String = ""
         Dim ZusammenFassen_Old As Boolean
 
         'Wind für zusammengefassten Baukörper berechnen
         ZusammenFassen_Old = LastGenWindDaten.Zusammenfassen
         'Staudruck
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.Staudruck, 3)) & ";q;Boeengeschwindigkeitsdruck q" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.Staudruck, 3)) & ";q;Boeengeschwindigkeitsdruck q" & vbCrLf
 
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.cpi_Druck, 3)) & ";cpiD;Innendruckbeiwert cpi,D (Ueberdruck)" & vbCrLf
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.cpi_Sog, 3)) & ";cpiS;Innendruckbeiwert cpi,S (Unterdruck)" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.cpi_Druck, 3)) & ";cpiD;Innendruckbeiwert cpi,D (Ueberdruck)" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.cpi_Sog, 3)) & ";cpiS;Innendruckbeiwert cpi,S (Unterdruck)" & vbCrLf
 
         ' The wall coefficients come from the combined-building calculation. Zusammenfassen is
         ' switched and the cp values are recomputed just for this.
         LastGenWindDaten.Zusammenfassen = True
         cpWerteErmitteln(True)
         'Aussendruckbeiwert Wand
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.cp10_DachWand(1), 3)) & ";cp10A;Aussendruckbeiwert Wand cp10,A" & vbCrLf
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.cp1_DachWand(1), 3)) & ";cp1A;Aussendruckbeiwert Wand cp1,A" & vbCrLf
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.cp10_DachWand(3), 3)) & ";cp10B;Aussendruckbeiwert Wand cp10,B" & vbCrLf
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.cp1_DachWand(3), 3)) & ";cp1B;Aussendruckbeiwert Wand cp1,B" & vbCrLf
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.cp10_DachWand(5), 3)) & ";cp10C;Aussendruckbeiwert Wand cp10,C" & vbCrLf
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.cp1_DachWand(5), 3)) & ";cp1C;Aussendruckbeiwert Wand cp1,C" & vbCrLf
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.cp10_DachWand(7), 3)) & ";cp10D;Aussendruckbeiwert Wand cp10,D" & vbCrLf
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.cp1_DachWand(7), 3)) & ";cp1D;Aussendruckbeiwert Wand cp1,D" & vbCrLf
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.cp10_DachWand(9), 3)) & ";cp10E;Aussendruckbeiwert Wand cp10,E" & vbCrLf
-        InhalComma &= CStr(Math.Round(LastGenWindDaten.cp1_DachWand(9), 3)) & ";cp1E;Aussendruckbeiwert Wand cp1,E" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.cp10_DachWand(1), 3)) & ";cp10A;Aussendruckbeiwert Wand cp10,A" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.cp1_DachWand(1), 3)) & ";cp1A;Aussendruckbeiwert Wand cp1,A" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.cp10_DachWand(3), 3)) & ";cp10B;Aussendruckbeiwert Wand cp10,B" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.cp1_DachWand(3), 3)) & ";cp1B;Aussendruckbeiwert Wand cp1,B" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.cp10_DachWand(5), 3)) & ";cp10C;Aussendruckbeiwert Wand cp10,C" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.cp1_DachWand(5), 3)) & ";cp1C;Aussendruckbeiwert Wand cp1,C" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.cp10_DachWand(7), 3)) & ";cp10D;Aussendruckbeiwert Wand cp10,D" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.cp1_DachWand(7), 3)) & ";cp1D;Aussendruckbeiwert Wand cp1,D" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.cp10_DachWand(9), 3)) & ";cp10E;Aussendruckbeiwert Wand cp10,E" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenWindDaten.cp1_DachWand(9), 3)) & ";cp1E;Aussendruckbeiwert Wand cp1,E" & vbCrLf
 
         ' The roof coefficients come from the separate calculation, so the cp arrays are
         ' recomputed with Zusammenfassen off.
@@ -689,21 +689,21 @@ Module Datei
         If (WindsogDachGrafikParameter.Abstand_L = WindsogDachGrafikParameter.Geb_L) And (WindsogDachGrafikParameter.Abstand_b = 0) Then
             'vor <---> hi
             'li <---> re
-            Call CSV_Erzeuge_Dach_Von_Unten(InhalComma, "0")
-            Call CSV_Erzeuge_Dach_Von_Links(InhalComma, "90")
-            Call CSV_Erzeuge_Dach_Von_Oben(InhalComma, "180")
-            Call CSV_Erzeuge_Dach_Von_Rechts(InhalComma, "270")
+            Call CSV_Erzeuge_Dach_Von_Unten(CSVInhalt, "0")
+            Call CSV_Erzeuge_Dach_Von_Links(CSVInhalt, "90")
+            Call CSV_Erzeuge_Dach_Von_Oben(CSVInhalt, "180")
+            Call CSV_Erzeuge_Dach_Von_Rechts(CSVInhalt, "270")
         Else
             'Standard für alle Gabeldachfälle
-            Call CSV_Erzeuge_Dach_Von_Links(InhalComma, "0")
-            Call CSV_Erzeuge_Dach_Von_Oben(InhalComma, "90")
-            Call CSV_Erzeuge_Dach_Von_Rechts(InhalComma, "180")
-            Call CSV_Erzeuge_Dach_Von_Unten(InhalComma, "270")
+            Call CSV_Erzeuge_Dach_Von_Links(CSVInhalt, "0")
+            Call CSV_Erzeuge_Dach_Von_Oben(CSVInhalt, "90")
+            Call CSV_Erzeuge_Dach_Von_Rechts(CSVInhalt, "180")
+            Call CSV_Erzeuge_Dach_Von_Unten(CSVInhalt, "270")
         End If
 
         'Schneelast und Schneelastformbeiwert
-        InhalComma &= CStr(Math.Round(LastGenSchneeDaten(AktSchneeanhaufung).sk, 3)) & ";sk;Schneelast sk" & vbCrLf
-        InhalComma &= CStr(Math.Round(LastGenSchneeDaten(AktSchneeanhaufung).Mue1, 3)) & ";mue;Formbeiwert Schnee mue" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenSchneeDaten(AktSchneeanhaufung).sk, 3)) & ";sk;Schneelast sk" & vbCrLf
+        CSVInhalt &= CStr(Math.Round(LastGenSchneeDaten(AktSchneeanhaufung).Mue1, 3)) & ";mue;Formbeiwert Schnee mue" & vbCrLf
 
 
         ' This restores the user's Zusammenfassen setting and recomputes both cases, so the
@@ -712,7 +712,7 @@ Module Datei
         Call cpWerteErmitteln(True)
         Call cpWerteErmitteln(False)
 
-        Return InhalComma
+        Return CSVInhalt
     End Function
 
     ''' <summary>

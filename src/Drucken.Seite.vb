@@ -20,7 +20,7 @@ Partial Module Drucken
         Dim Y_neu As Single
         Dim Grafikhoehe, GrafikBreite As Integer
         Dim CalculateMode As Boolean
-        Dim EreichOrdn() As Integer
+        Dim BereichOrdnung() As Integer
 
         ' The rest of this function works on these module fields rather than on the parameters, so
         ' they are set before the first output call.
@@ -2407,18 +2407,18 @@ Partial Module Drucken
                         Vorschub(0.5)
                     End If
                     ' Columns are label, unit, then at most one region each named A, B or B/C, and
-                    ' D, in that order. EreichOrdn maps each column to its region index, and a
+                    ' D, in that order. BereichOrdnung maps each column to its region index, and a
                     ' region that is not found just drops its column.
                     DruckTabIni(5, 5, 1, 1)
                     strTabelle.Inhalt(1, 1) = "Windbereich"
                     strTabelle.Inhalt(1, 2) = ""
                     strTabelle.nSpalten = 2
-                    ReDim EreichOrdn(3)
+                    ReDim BereichOrdnung(3)
 
                     For ZeilenIndex = 1 To 24
                         If LastGenWind.LastGenWindDaten.BereichBez(ZeilenIndex) = "A" Then
                             strTabelle.nSpalten = strTabelle.nSpalten + 1
-                            EreichOrdn(strTabelle.nSpalten - 2) = ZeilenIndex
+                            BereichOrdnung(strTabelle.nSpalten - 2) = ZeilenIndex
                             strTabelle.Inhalt(1, strTabelle.nSpalten) = LastGenWind.LastGenWindDaten.BereichBez(ZeilenIndex)
                             strTabelle.Spaltenbreite(strTabelle.nSpalten) = SmartPrintBedarf("-999.99", AusrichtungLinks, True, True, False)
                             Exit For
@@ -2428,7 +2428,7 @@ Partial Module Drucken
                     For ZeilenIndex = 1 To 24
                         If LastGenWind.LastGenWindDaten.BereichBez(ZeilenIndex) = "B" Or LastGenWind.LastGenWindDaten.BereichBez(ZeilenIndex) = "B/C" Then
                             strTabelle.nSpalten = strTabelle.nSpalten + 1
-                            EreichOrdn(strTabelle.nSpalten - 2) = ZeilenIndex
+                            BereichOrdnung(strTabelle.nSpalten - 2) = ZeilenIndex
                             strTabelle.Inhalt(1, strTabelle.nSpalten) = LastGenWind.LastGenWindDaten.BereichBez(ZeilenIndex)
                             strTabelle.Spaltenbreite(strTabelle.nSpalten) = SmartPrintBedarf("-999.99", AusrichtungLinks, True, True, False)
                             Exit For
@@ -2438,7 +2438,7 @@ Partial Module Drucken
                     For ZeilenIndex = 1 To 24
                         If LastGenWind.LastGenWindDaten.BereichBez(ZeilenIndex) = "D" Then
                             strTabelle.nSpalten = strTabelle.nSpalten + 1
-                            EreichOrdn(strTabelle.nSpalten - 2) = ZeilenIndex
+                            BereichOrdnung(strTabelle.nSpalten - 2) = ZeilenIndex
                             strTabelle.Inhalt(1, strTabelle.nSpalten) = LastGenWind.LastGenWindDaten.BereichBez(ZeilenIndex)
                             strTabelle.Spaltenbreite(strTabelle.nSpalten) = SmartPrintBedarf("-999.99", AusrichtungLinks, True, True, False)
                             Exit For
@@ -2448,14 +2448,14 @@ Partial Module Drucken
                     strTabelle.Inhalt(2, 1) = " Winddruckbeiwert c&#p&#,&#D,&#n&#e&#t"
                     strTabelle.Inhalt(2, 2) = "[-]"
                     For ZeilenIndex = 1 To (strTabelle.nSpalten - 2)
-                        strTabelle.Inhalt(2, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cpD_Dach(EreichOrdn(ZeilenIndex)), "0.00")
+                        strTabelle.Inhalt(2, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cpD_Dach(BereichOrdnung(ZeilenIndex)), "0.00")
                     Next
 
 
                     strTabelle.Inhalt(3, 1) = " Windsogbeiwert c&#p&#,&#S,&#n&#e&#t"
                     strTabelle.Inhalt(3, 2) = "[-]"
                     For ZeilenIndex = 1 To (strTabelle.nSpalten - 2)
-                        strTabelle.Inhalt(3, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cp10_DachWand(EreichOrdn(ZeilenIndex)), "0.00")
+                        strTabelle.Inhalt(3, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cp10_DachWand(BereichOrdnung(ZeilenIndex)), "0.00")
                     Next
 
                     strTabelle.Inhalt(4, 1) = "Winddrucklast w&#D&#,&#k"
@@ -2465,14 +2465,14 @@ Partial Module Drucken
                     For ZeilenIndex = 1 To (strTabelle.nSpalten - 2)
                         ' These are net values: the coefficient times q with no internal pressure.
                         ' For example, -1.20 * 0.65 = -0.78 kN/m².
-                        strTabelle.Inhalt(4, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cpD_Dach(EreichOrdn(ZeilenIndex)) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
+                        strTabelle.Inhalt(4, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cpD_Dach(BereichOrdnung(ZeilenIndex)) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
                     Next
 
                     strTabelle.Inhalt(5, 1) = "Windsoglast w&#S&#,&#k"
                     strTabelle.Inhalt(5, 2) = " [kN/m²] "
 
                     For ZeilenIndex = 1 To (strTabelle.nSpalten - 2)
-                        strTabelle.Inhalt(5, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cp10_DachWand(EreichOrdn(ZeilenIndex)) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
+                        strTabelle.Inhalt(5, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cp10_DachWand(BereichOrdnung(ZeilenIndex)) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
                     Next
                     DruckeTabelle()
                 Else
@@ -2646,7 +2646,7 @@ Partial Module Drucken
                                 ' These fixed region indices pick the columns for each wind
                                 ' direction from the order BereicheSortieren leaves. For 0° and
                                 ' 180° the two index sets swap between Dachform 4 and 5.
-                                ReDim EreichOrdn(5)
+                                ReDim BereichOrdnung(5)
 
                                 Dim AktAnstroemwinkel As Integer
                                 Dim nBereicheSortieren As Integer = 0
@@ -2668,32 +2668,32 @@ Partial Module Drucken
                                         Case 1
                                             nBereicheSortieren = 3
                                             If LastGenWind.LastGenWindDaten.Dachform = 4 Then
-                                                EreichOrdn(1) = 3
-                                                EreichOrdn(2) = 6
-                                                EreichOrdn(3) = 9
+                                                BereichOrdnung(1) = 3
+                                                BereichOrdnung(2) = 6
+                                                BereichOrdnung(3) = 9
                                             Else
-                                                EreichOrdn(1) = 4
-                                                EreichOrdn(2) = 7
-                                                EreichOrdn(3) = 10
+                                                BereichOrdnung(1) = 4
+                                                BereichOrdnung(2) = 7
+                                                BereichOrdnung(3) = 10
                                             End If
                                         Case 2
                                             nBereicheSortieren = 5
-                                            EreichOrdn(1) = 1
-                                            EreichOrdn(2) = 2
-                                            EreichOrdn(3) = 5
-                                            EreichOrdn(4) = 8
-                                            EreichOrdn(5) = 11
+                                            BereichOrdnung(1) = 1
+                                            BereichOrdnung(2) = 2
+                                            BereichOrdnung(3) = 5
+                                            BereichOrdnung(4) = 8
+                                            BereichOrdnung(5) = 11
                                         Case 3
                                             nBereicheSortieren = 3
                                             If LastGenWind.LastGenWindDaten.Dachform = 5 Then
 
-                                                EreichOrdn(1) = 3
-                                                EreichOrdn(2) = 6
-                                                EreichOrdn(3) = 9
+                                                BereichOrdnung(1) = 3
+                                                BereichOrdnung(2) = 6
+                                                BereichOrdnung(3) = 9
                                             Else
-                                                EreichOrdn(1) = 4
-                                                EreichOrdn(2) = 7
-                                                EreichOrdn(3) = 10
+                                                BereichOrdnung(1) = 4
+                                                BereichOrdnung(2) = 7
+                                                BereichOrdnung(3) = 10
                                             End If
                                     End Select
 
@@ -2703,14 +2703,14 @@ Partial Module Drucken
                                     strTabelle.Inhalt(1, 1) = "Windbereich"
                                     strTabelle.Inhalt(1, 2) = ""
                                     For zeile = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(1, 2 + zeile) = LastGenWind.LastGenWindDaten.BereichBez(EreichOrdn(zeile))
+                                        strTabelle.Inhalt(1, 2 + zeile) = LastGenWind.LastGenWindDaten.BereichBez(BereichOrdnung(zeile))
                                         strTabelle.Spaltenbreite(2 + zeile) = SmartPrintBedarf("-999.99", AusrichtungLinks, True, True, False)
                                     Next
 
                                     strTabelle.Inhalt(2, 1) = " Windsogbeiwert c&#p&#,&#a&#,&#S&#,&#1&#0 (A > 10 m²)"
                                     strTabelle.Inhalt(2, 2) = "[-]"
                                     For ZeilenIndex = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(2, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cp10_DachWand(EreichOrdn(ZeilenIndex)), "0.00")
+                                        strTabelle.Inhalt(2, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cp10_DachWand(BereichOrdnung(ZeilenIndex)), "0.00")
                                     Next
 
 
@@ -2718,45 +2718,45 @@ Partial Module Drucken
                                         strTabelle.Inhalt(3 + ZeilenZaehler, 1) = "Windsogbeiwert c&#p&#,&#a&#,&#S&# (A = " & Format(LastGenWind.LastGenWindDaten.cp_Zusatzflaechen_Dach(ZeilenZaehler), "0.00") & " m²)"
                                         strTabelle.Inhalt(3 + ZeilenZaehler, 2) = "[-]"
                                         For ZeilenIndex = 1 To nBereicheSortieren
-                                            strTabelle.Inhalt(3 + ZeilenZaehler, 2 + ZeilenIndex) = Format(LastGenWind.cpWert_Lasteinzugsflaechen(LastGenWind.LastGenWindDaten.cp_Zusatzflaechen_Dach(ZeilenZaehler), LastGenWind.LastGenWindDaten.cp10_DachWand(EreichOrdn(ZeilenIndex)), LastGenWind.LastGenWindDaten.cp1_DachWand(EreichOrdn(ZeilenIndex))), "0.00")
+                                            strTabelle.Inhalt(3 + ZeilenZaehler, 2 + ZeilenIndex) = Format(LastGenWind.cpWert_Lasteinzugsflaechen(LastGenWind.LastGenWindDaten.cp_Zusatzflaechen_Dach(ZeilenZaehler), LastGenWind.LastGenWindDaten.cp10_DachWand(BereichOrdnung(ZeilenIndex)), LastGenWind.LastGenWindDaten.cp1_DachWand(BereichOrdnung(ZeilenIndex))), "0.00")
                                         Next
                                     Next
                                     strTabelle.Inhalt(3 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 1) = "Windsogbeiwert c&#p&#,&#a&#,&#S&#,&#1 (A ≤ 1 m²)"
                                     strTabelle.Inhalt(3 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2) = "[-]"
                                     For ZeilenIndex = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(3 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cp1_DachWand(EreichOrdn(ZeilenIndex)), "0.00")
+                                        strTabelle.Inhalt(3 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cp1_DachWand(BereichOrdnung(ZeilenIndex)), "0.00")
                                     Next
 
                                     strTabelle.Inhalt(4 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 1) = "Winddruckbeiwert c&#p&#,&#a&#,&#D"
                                     strTabelle.Inhalt(4 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2) = "[-]"
                                     For ZeilenIndex = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(4 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cpD_Dach(EreichOrdn(ZeilenIndex)), "0.00")
+                                        strTabelle.Inhalt(4 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cpD_Dach(BereichOrdnung(ZeilenIndex)), "0.00")
                                     Next
 
                                     strTabelle.Inhalt(5 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 1) = "Windsoglast w&#S&#,&#1&#0&#,&#k (A > 10 m²)"
                                     strTabelle.Inhalt(5 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2) = " [kN/m²] "
                                     For ZeilenIndex = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(5 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2 + ZeilenIndex) = Format((LastGenWind.LastGenWindDaten.cp10_DachWand(EreichOrdn(ZeilenIndex)) - LastGenWind.LastGenWindDaten.cpi_Druck) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
+                                        strTabelle.Inhalt(5 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2 + ZeilenIndex) = Format((LastGenWind.LastGenWindDaten.cp10_DachWand(BereichOrdnung(ZeilenIndex)) - LastGenWind.LastGenWindDaten.cpi_Druck) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
                                     Next
                                     For ZeilenZaehler = 0 To (LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach - 1)
                                         strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach + ZeilenZaehler, 1) = "Windsoglast w&#S&#,&#k (A = " & Format(LastGenWind.LastGenWindDaten.cp_Zusatzflaechen_Dach(ZeilenZaehler), "0.00") & " m²)"""
                                         strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach + ZeilenZaehler, 2) = " [kN/m²] "
                                         For ZeilenIndex = 1 To nBereicheSortieren
-                                            strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach + ZeilenZaehler, 2 + ZeilenIndex) = Format((LastGenWind.cpWert_Lasteinzugsflaechen(LastGenWind.LastGenWindDaten.cp_Zusatzflaechen_Dach(ZeilenZaehler), LastGenWind.LastGenWindDaten.cp10_DachWand(EreichOrdn(ZeilenIndex)), LastGenWind.LastGenWindDaten.cp1_DachWand(EreichOrdn(ZeilenIndex))) - LastGenWind.LastGenWindDaten.cpi_Druck) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
+                                            strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach + ZeilenZaehler, 2 + ZeilenIndex) = Format((LastGenWind.cpWert_Lasteinzugsflaechen(LastGenWind.LastGenWindDaten.cp_Zusatzflaechen_Dach(ZeilenZaehler), LastGenWind.LastGenWindDaten.cp10_DachWand(BereichOrdnung(ZeilenIndex)), LastGenWind.LastGenWindDaten.cp1_DachWand(BereichOrdnung(ZeilenIndex))) - LastGenWind.LastGenWindDaten.cpi_Druck) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
                                         Next
                                     Next
 
                                     strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 1) = "Windsoglast w&#S&#,&#1&#,&#k (A ≤ 1 m²)"
                                     strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 2) = "[kN/m²]"
                                     For ZeilenIndex = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 2 + ZeilenIndex) = Format((LastGenWind.LastGenWindDaten.cp1_DachWand(EreichOrdn(ZeilenIndex)) - LastGenWind.LastGenWindDaten.cpi_Druck) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
+                                        strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 2 + ZeilenIndex) = Format((LastGenWind.LastGenWindDaten.cp1_DachWand(BereichOrdnung(ZeilenIndex)) - LastGenWind.LastGenWindDaten.cpi_Druck) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
                                     Next
 
 
                                     strTabelle.Inhalt(7 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 1) = "Winddrucklast w&#D&#,&#k"
                                     strTabelle.Inhalt(7 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 2) = "[kN/m²]"
                                     For ZeilenIndex = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(7 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 2 + ZeilenIndex) = Format((LastGenWind.LastGenWindDaten.cpD_Dach(EreichOrdn(ZeilenIndex)) - LastGenWind.LastGenWindDaten.cpi_Sog) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
+                                        strTabelle.Inhalt(7 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 2 + ZeilenIndex) = Format((LastGenWind.LastGenWindDaten.cpD_Dach(BereichOrdnung(ZeilenIndex)) - LastGenWind.LastGenWindDaten.cpi_Sog) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
                                     Next
 
                                     DruckeTabelle()
@@ -2845,7 +2845,7 @@ Partial Module Drucken
                             Else
 
 
-                                ReDim EreichOrdn(5)
+                                ReDim BereichOrdnung(5)
 
                                 Dim AktAnstroemwinkel As Integer
                                 Dim nBereicheSortieren As Integer = 0
@@ -2866,17 +2866,17 @@ Partial Module Drucken
                                             ' Duopitch roofs show regions 2, 4, 6, 8 and 9 for 0°,
                                             ' and regions 1, 3, 5 and 7 for 90°.
                                             nBereicheSortieren = 5
-                                            EreichOrdn(1) = 2
-                                            EreichOrdn(2) = 4
-                                            EreichOrdn(3) = 6
-                                            EreichOrdn(4) = 8
-                                            EreichOrdn(5) = 9
+                                            BereichOrdnung(1) = 2
+                                            BereichOrdnung(2) = 4
+                                            BereichOrdnung(3) = 6
+                                            BereichOrdnung(4) = 8
+                                            BereichOrdnung(5) = 9
                                         Case 2
                                             nBereicheSortieren = 4
-                                            EreichOrdn(1) = 1
-                                            EreichOrdn(2) = 3
-                                            EreichOrdn(3) = 5
-                                            EreichOrdn(4) = 7
+                                            BereichOrdnung(1) = 1
+                                            BereichOrdnung(2) = 3
+                                            BereichOrdnung(3) = 5
+                                            BereichOrdnung(4) = 7
                                     End Select
 
 
@@ -2885,14 +2885,14 @@ Partial Module Drucken
                                     strTabelle.Inhalt(1, 1) = "Windbereich"
                                     strTabelle.Inhalt(1, 2) = ""
                                     For zeile = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(1, 2 + zeile) = LastGenWind.LastGenWindDaten.BereichBez(EreichOrdn(zeile))
+                                        strTabelle.Inhalt(1, 2 + zeile) = LastGenWind.LastGenWindDaten.BereichBez(BereichOrdnung(zeile))
                                         strTabelle.Spaltenbreite(2 + zeile) = SmartPrintBedarf("-999.99", AusrichtungLinks, True, True, False)
                                     Next
 
                                     strTabelle.Inhalt(2, 1) = " Windsogbeiwert c&#p&#,&#a&#,&#S&#,&#1&#0 (A > 10 m²)"
                                     strTabelle.Inhalt(2, 2) = "[-]"
                                     For ZeilenIndex = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(2, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cp10_DachWand(EreichOrdn(ZeilenIndex)), "0.00")
+                                        strTabelle.Inhalt(2, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cp10_DachWand(BereichOrdnung(ZeilenIndex)), "0.00")
                                     Next
 
 
@@ -2900,46 +2900,46 @@ Partial Module Drucken
                                         strTabelle.Inhalt(3 + ZeilenZaehler, 1) = "Windsogbeiwert c&#p&#,&#a&#,&#S&# (A = " & Format(LastGenWind.LastGenWindDaten.cp_Zusatzflaechen_Dach(ZeilenZaehler), "0.00") & " m²)"
                                         strTabelle.Inhalt(3 + ZeilenZaehler, 2) = "[-]"
                                         For ZeilenIndex = 1 To nBereicheSortieren
-                                            strTabelle.Inhalt(3 + ZeilenZaehler, 2 + ZeilenIndex) = Format(LastGenWind.cpWert_Lasteinzugsflaechen(LastGenWind.LastGenWindDaten.cp_Zusatzflaechen_Dach(ZeilenZaehler), LastGenWind.LastGenWindDaten.cp10_DachWand(EreichOrdn(ZeilenIndex)), LastGenWind.LastGenWindDaten.cp1_DachWand(EreichOrdn(ZeilenIndex))), "0.00")
+                                            strTabelle.Inhalt(3 + ZeilenZaehler, 2 + ZeilenIndex) = Format(LastGenWind.cpWert_Lasteinzugsflaechen(LastGenWind.LastGenWindDaten.cp_Zusatzflaechen_Dach(ZeilenZaehler), LastGenWind.LastGenWindDaten.cp10_DachWand(BereichOrdnung(ZeilenIndex)), LastGenWind.LastGenWindDaten.cp1_DachWand(BereichOrdnung(ZeilenIndex))), "0.00")
                                         Next
                                     Next
 
                                     strTabelle.Inhalt(3 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 1) = "Windsogbeiwert c&#p&#,&#a&#,&#S&#,&#1 (A ≤ 1 m²)"
                                     strTabelle.Inhalt(3 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2) = "[-]"
                                     For ZeilenIndex = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(3 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cp1_DachWand(EreichOrdn(ZeilenIndex)), "0.00")
+                                        strTabelle.Inhalt(3 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cp1_DachWand(BereichOrdnung(ZeilenIndex)), "0.00")
                                     Next
 
                                     strTabelle.Inhalt(4 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 1) = "Winddruckbeiwert c&#p&#,&#a&#,&#D"
                                     strTabelle.Inhalt(4 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2) = "[-]"
                                     For ZeilenIndex = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(4 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cpD_Dach(EreichOrdn(ZeilenIndex)), "0.00")
+                                        strTabelle.Inhalt(4 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2 + ZeilenIndex) = Format(LastGenWind.LastGenWindDaten.cpD_Dach(BereichOrdnung(ZeilenIndex)), "0.00")
                                     Next
 
                                     strTabelle.Inhalt(5 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 1) = "Windsoglast w&#S&#,&#1&#0&#,&#k (A > 10 m²)"
                                     strTabelle.Inhalt(5 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2) = " [kN/m²] "
                                     For ZeilenIndex = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(5 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2 + ZeilenIndex) = Format((LastGenWind.LastGenWindDaten.cp10_DachWand(EreichOrdn(ZeilenIndex)) - LastGenWind.LastGenWindDaten.cpi_Druck) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
+                                        strTabelle.Inhalt(5 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach, 2 + ZeilenIndex) = Format((LastGenWind.LastGenWindDaten.cp10_DachWand(BereichOrdnung(ZeilenIndex)) - LastGenWind.LastGenWindDaten.cpi_Druck) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
                                     Next
                                     For ZeilenZaehler = 0 To (LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach - 1)
                                         strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach + ZeilenZaehler, 1) = "Windsoglast w&#S&#,&#k (A = " & Format(LastGenWind.LastGenWindDaten.cp_Zusatzflaechen_Dach(ZeilenZaehler), "0.00") & " m²)"""
                                         strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach + ZeilenZaehler, 2) = " [kN/m²] "
                                         For ZeilenIndex = 1 To nBereicheSortieren
-                                            strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach + ZeilenZaehler, 2 + ZeilenIndex) = Format((LastGenWind.cpWert_Lasteinzugsflaechen(LastGenWind.LastGenWindDaten.cp_Zusatzflaechen_Dach(ZeilenZaehler), LastGenWind.LastGenWindDaten.cp10_DachWand(EreichOrdn(ZeilenIndex)), LastGenWind.LastGenWindDaten.cp1_DachWand(EreichOrdn(ZeilenIndex))) - LastGenWind.LastGenWindDaten.cpi_Druck) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
+                                            strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach + ZeilenZaehler, 2 + ZeilenIndex) = Format((LastGenWind.cpWert_Lasteinzugsflaechen(LastGenWind.LastGenWindDaten.cp_Zusatzflaechen_Dach(ZeilenZaehler), LastGenWind.LastGenWindDaten.cp10_DachWand(BereichOrdnung(ZeilenIndex)), LastGenWind.LastGenWindDaten.cp1_DachWand(BereichOrdnung(ZeilenIndex))) - LastGenWind.LastGenWindDaten.cpi_Druck) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
                                         Next
                                     Next
 
                                     strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 1) = "Windsoglast w&#S&#,&#1&#,&#k (A ≤ 1 m²)"
                                     strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 2) = "[kN/m²]"
                                     For ZeilenIndex = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 2 + ZeilenIndex) = Format((LastGenWind.LastGenWindDaten.cp1_DachWand(EreichOrdn(ZeilenIndex)) - LastGenWind.LastGenWindDaten.cpi_Druck) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
+                                        strTabelle.Inhalt(6 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 2 + ZeilenIndex) = Format((LastGenWind.LastGenWindDaten.cp1_DachWand(BereichOrdnung(ZeilenIndex)) - LastGenWind.LastGenWindDaten.cpi_Druck) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
                                     Next
 
 
                                     strTabelle.Inhalt(7 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 1) = "Winddrucklast w&#D&#,&#k"
                                     strTabelle.Inhalt(7 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 2) = "[kN/m²]"
                                     For ZeilenIndex = 1 To nBereicheSortieren
-                                        strTabelle.Inhalt(7 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 2 + ZeilenIndex) = Format((LastGenWind.LastGenWindDaten.cpD_Dach(EreichOrdn(ZeilenIndex)) - LastGenWind.LastGenWindDaten.cpi_Sog) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
+                                        strTabelle.Inhalt(7 + LastGenWind.LastGenWindDaten.cp_AnzZusatzflaechen_Dach * 2, 2 + ZeilenIndex) = Format((LastGenWind.LastGenWindDaten.cpD_Dach(BereichOrdnung(ZeilenIndex)) - LastGenWind.LastGenWindDaten.cpi_Sog) * LastGenWind.LastGenWindDaten.Staudruck, "0.00")
                                     Next
 
                                     DruckeTabelle()

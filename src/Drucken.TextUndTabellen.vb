@@ -35,7 +35,7 @@ Partial Module Drucken
         Dim SkalEL As Single = EinzugLinks
         Dim SkalER As Single = EinzugRechts
         Dim TabFont As Font = DruckFont
-        Dim yuu As Single
+        Dim yUnten As Single
 
         'Spaltenbreite berechnen nur falls nicht vorgegeben
         For Spalte As Integer = 1 To strTabelle.nSpalten
@@ -96,7 +96,7 @@ Partial Module Drucken
             Vorschub(HoehenFaktor)
         Next Zeile
         Vorschub(-(HoehenFaktor - 1) / 2)
-        yuu = Y
+        yUnten = Y
 
         'Vertikallinien
         EinzugLinks = Druckbereich.X + SkalEL
@@ -105,7 +105,7 @@ Partial Module Drucken
                 EinzugLinks = EinzugLinks + strTabelle.Spaltenbreite(Spalte)
             End If
             'Nur wenn auf dieser Seite
-            If (AktSeite = SeitenNr) Then g.DrawLine(Pens.Black, EinzugLinks, SkalY, EinzugLinks, yuu)
+            If (AktSeite = SeitenNr) Then g.DrawLine(Pens.Black, EinzugLinks, SkalY, EinzugLinks, yUnten)
         Next
 
         EinzugLinks = SkalEL
@@ -189,7 +189,7 @@ Partial Module Drucken
         Dim TextFont(1000) As System.Drawing.Font
         Dim Unterstreichen(1000) As Boolean
         Dim Fett(1000) As Boolean
-        Dim rndx(1000) As Boolean
+        Dim Zeilenende(1000) As Boolean
         Dim sf As StringFormat
         Dim Layout_Rectangle As System.Drawing.RectangleF
         Dim BerechnungsReturn As Single
@@ -202,7 +202,7 @@ Partial Module Drucken
         ReDim TextFont(1000)
         ReDim Unterstreichen(1000)
         ReDim Fett(1000)
-        ReDim rndx(1000)
+        ReDim Zeilenende(1000)
 
         sf = New StringFormat()
         sf.Alignment = StringAlignment.Near
@@ -381,7 +381,7 @@ Partial Module Drucken
         End If
 
         For i = 1 To k
-            rndx(i) = False
+            Zeilenende(i) = False
         Next
 
         Platz = Druckbereich.Width - EinzugLinks - EinzugRechts
@@ -394,9 +394,9 @@ L20:    j = 0
             BerechnungsReturn = g.MeasureString(RowTxt(i), TextFont(i), New PointF(0, 0), sf).Width
             sx = sx + BerechnungsReturn
             TextZeile(i) = AnzZeilen
-            ' TextZeile is set before the counter advances, so a segment flagged in rndx stays on
+            ' TextZeile is set before the counter advances, so a segment flagged in Zeilenende stays on
             ' the current line and the next segment starts a new one.
-            If rndx(i) Then
+            If Zeilenende(i) Then
                 AnzZeilen = AnzZeilen + 1
                 sx = 0
             End If
@@ -410,7 +410,7 @@ L20:    j = 0
         Next
         GoTo L47
 ' Scans the overflowing segment backwards for a space at which the text before it still fits; the
-' space itself is dropped, the rest moves into a new segment i+1 and rndx(i) ends the line, then
+' space itself is dropped, the rest moves into a new segment i+1 and Zeilenende(i) ends the line, then
 ' line assignment restarts from scratch at L20.
 L25:    m = Len(RowTxt(i))
 L30:    'Suche letzter Text der in Zeile passt
@@ -422,16 +422,16 @@ L30:    'Suche letzter Text der in Zeile passt
                     TextFont(j) = TextFont(j - 1)
                     Unterstreichen(j) = Unterstreichen(j - 1)
                     Fett(j) = Fett(j - 1)
-                    rndx(j) = False
+                    Zeilenende(j) = False
                 Next
                 RowTxt(i + 1) = Right(RowTxt(i), Len(RowTxt(i)) - m)
                 TextFont(i + 1) = TextFont(i)
                 Unterstreichen(i + 1) = Unterstreichen(i)
                 Fett(i + 1) = Fett(i)
-                rndx(i + 1) = False
+                Zeilenende(i + 1) = False
 
                 RowTxt(i) = Left(RowTxt(i), m - 1)
-                rndx(i) = True
+                Zeilenende(i) = True
 
                 GoTo L20
             End If
@@ -439,7 +439,7 @@ L30:    'Suche letzter Text der in Zeile passt
         ' No fitting space in this segment, so the break goes after the previous segment and the
         ' whole segment moves to the next line.
         If m = 1 Then       'einzeilig
-            rndx(i - 1) = True
+            Zeilenende(i - 1) = True
             Neustarts += 1
             If Neustarts = 1000 Then
                 MessageBox.Show("Sub SmartPrint: Text zu lang!")

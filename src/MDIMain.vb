@@ -149,7 +149,7 @@ Public Class MDIMain
     ''' file (set by Datei.vb), or shows the bare title when the open failed and reset the data.
     ''' </summary>
     Private Sub NachDemOeffnen()
-        NaviAkualisieren()
+        NaviAktualisieren()
         NavigationIni(0)
         Anzeige()
         TitelSetzen()

@@ -68,7 +68,7 @@ Module Navigation
     ''' Switches the screens on and off from LastGenDaten: the site for ÖNORM, the roof wind screens
     ''' with a roof wind load, the snow screen with the standard snow load or drifts.
     ''' </summary>
-    Public Sub NaviAkualisieren()
+    Public Sub NaviAktualisieren()
         Dim WindDach, WindDachVorher As Boolean
 
         If musrNavigation.aktiviert Is Nothing Then ReDim musrNavigation.aktiviert(nMasken)

@@ -24,7 +24,7 @@ Module Programm
             DateiListeOeffnen(1)
         End If
         Dateilesen_nach_NeuStart = False
-        NaviAkualisieren()
+        NaviAktualisieren()
         NavigationIni(0)
         MDIMain.DefInstance.Anzeige()
 

@@ -180,7 +180,7 @@ Public Class childBasis
       LastGenDaten.LastDach_Regelschnee = CheckLastDachSR.Checked
       ' EingabeIni runs again because the snow settings drive Check1 and can be changed by it.
       EingabeIni()
-      NaviAkualisieren()
+      NaviAktualisieren()
       Call NavigationIni(0)
       ChildNavigationSperren()
       DateiGeaendert = True
@@ -195,7 +195,7 @@ Public Class childBasis
   Private Sub CheckLastDachWD_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckLastDachWD.CheckedChanged
     If IniModus = False Then
       LastGenDaten.LastDach_Winddruck = CheckLastDachWD.Checked
-      NaviAkualisieren()
+      NaviAktualisieren()
       Call NavigationIni(0)
       ChildNavigationSperren()
       DateiGeaendert = True
@@ -205,7 +205,7 @@ Public Class childBasis
   Private Sub CheckLastDachWS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckLastDachWS.CheckedChanged
     If IniModus = False Then
       LastGenDaten.LastDach_Windsog = CheckLastDachWS.Checked
-      NaviAkualisieren()
+      NaviAktualisieren()
       Call NavigationIni(0)
       ChildNavigationSperren()
       DateiGeaendert = True
@@ -215,7 +215,7 @@ Public Class childBasis
   Private Sub CheckLastWandWD_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckLastWandWD.CheckedChanged
     If IniModus = False Then
       LastGenDaten.LastWand_Winddruck = CheckLastWandWD.Checked
-      NaviAkualisieren()
+      NaviAktualisieren()
       Call NavigationIni(0)
       ChildNavigationSperren()
       DateiGeaendert = True
@@ -225,7 +225,7 @@ Public Class childBasis
   Private Sub CheckLastWandWS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckLastWandWS.CheckedChanged
     If IniModus = False Then
       LastGenDaten.LastWand_Windsog = CheckLastWandWS.Checked
-      NaviAkualisieren()
+      NaviAktualisieren()
       Call NavigationIni(0)
       ChildNavigationSperren()
       DateiGeaendert = True
@@ -244,7 +244,7 @@ Public Class childBasis
       ' One box sets both pressure and suction for the roof.
       LastGenDaten.LastDach_Winddruck = CheckWindDach.Checked
       LastGenDaten.LastDach_Windsog = CheckWindDach.Checked
-      NaviAkualisieren()
+      NaviAktualisieren()
       Call NavigationIni(0)
       ChildNavigationSperren()
       DateiGeaendert = True
@@ -255,7 +255,7 @@ Public Class childBasis
     If IniModus = False Then
       LastGenDaten.LastWand_Winddruck = CheckWindWand.Checked
       LastGenDaten.LastWand_Windsog = CheckWindWand.Checked
-      NaviAkualisieren()
+      NaviAktualisieren()
       Call NavigationIni(0)
       ChildNavigationSperren()
       DateiGeaendert = True
@@ -270,7 +270,7 @@ Public Class childBasis
         LastGenDaten.LastDach_Schneeanh = NumAnzSchneeanh.Value
         ' EingabeIni runs again so that a count above zero switches on the standard snow load.
         EingabeIni()
-        NaviAkualisieren()
+        NaviAktualisieren()
         Call NavigationIni(0)
         ChildNavigationSperren()
         DateiGeaendert = True
@@ -300,7 +300,7 @@ Public Class childBasis
       End If
       DateiGeaendert = True
       EingabeIni()
-      NaviAkualisieren()
+      NaviAktualisieren()
       Call NavigationIni(0)
       ChildNavigationSperren()
     End If
@@ -353,7 +353,7 @@ Public Class childBasis
 
       ' Re-syncs the radio buttons and the wall wind checkbox with the new Dachform.
       EingabeIni()
-      NaviAkualisieren()
+      NaviAktualisieren()
       Call NavigationIni(0)
       ChildNavigationSperren()
     End If

@@ -101,7 +101,7 @@ Partial Public Class childWindDachBereichuebersicht
         brushFeldBeschriftung = New SolidBrush(Color.Black)
         StringFormatHorizontal = New StringFormat
         StringFormatVertikal = New StringFormat(StringFormatFlags.DirectionVertical)
-        pen_System_Auflager_Dottet = New Pen(Color.Black, 2)
+        pen_System_Auflager_Dotted = New Pen(Color.Black, 2)
         schnittLinePen = New Pen(Color.Magenta, 2)
         schnittLinePen.DashStyle = DashStyle.DashDot
         schnittTraegerPen = New Pen(Color.Black, 1)

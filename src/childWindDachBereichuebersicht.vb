@@ -19,7 +19,7 @@ Partial Public Class childWindDachBereichuebersicht
     Private brushH As System.Drawing.Drawing2D.HatchBrush
     Private brushI As System.Drawing.Drawing2D.HatchBrush
 
-    Private pen_System_Auflager_Dottet As Pen
+    Private pen_System_Auflager_Dotted As Pen
 
     Private field_Fh() As System.Drawing.Drawing2D.GraphicsPath
     Private field_Ft() As System.Drawing.Drawing2D.GraphicsPath
@@ -81,10 +81,10 @@ Partial Public Class childWindDachBereichuebersicht
         rotWindrichtungen()
         calcBemassung()
 
-        pen_System_Auflager_Dottet.DashStyle = Drawing2D.DashStyle.DashDot
+        pen_System_Auflager_Dotted.DashStyle = Drawing2D.DashStyle.DashDot
         ' The pen's transform keeps the stroke width along x and squashes it to 5 % along y.
-        pen_System_Auflager_Dottet.ResetTransform()
-        pen_System_Auflager_Dottet.ScaleTransform(1, 0.05)
+        pen_System_Auflager_Dotted.ResetTransform()
+        pen_System_Auflager_Dotted.ScaleTransform(1, 0.05)
 
         'Timer1 simuliert die Klick-Ini-Anforderung 
         IniCount = IniCount + 1

@@ -467,7 +467,7 @@ Partial Public Class childWindDachGeometrie
             If LastGenDaten.LastWand_Winddruck = True Or LastGenDaten.LastWand_Windsog = True Then
                 LastGenDaten.LastWand_Winddruck = False
                 LastGenDaten.LastWand_Windsog = False
-                NaviAkualisieren()
+                NaviAktualisieren()
                 NavigationIni(0)
                 Call ChildNavigationSperren()
             End If

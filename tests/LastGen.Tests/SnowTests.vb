@@ -194,7 +194,7 @@ Public Class SnowTests
         Testumgebung.Starten()
         LastGenDaten.HuNN = 0
         LastGenDaten.LastDach_Regelschnee = True
-        NaviAkualisieren()
+        NaviAktualisieren()
         musrNavigation.markiert = 9
         MDIMain.DefInstance.Anzeige()
         Dim f As childRegelschneelast = Assert.IsType(Of childRegelschneelast)(MDIMain.DefInstance.ActiveMdiChild)

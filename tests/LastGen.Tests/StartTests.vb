@@ -51,7 +51,7 @@ Public Class StartTests
         LastGenDaten.LastDach_Schneeanh = Schneeanh
         LastGenDaten.LastDach_Windsog = WindDach
         LastGenDaten.LastWand_Winddruck = WindWand
-        NaviAkualisieren()
+        NaviAktualisieren()
         NavigationIni(0)
         Assert.Equal(Erwartet, Masken())
         Assert.Equal(Erwartet, Navigator())

@@ -29,7 +29,7 @@ Public Class WindDachTests
     ''' <summary>Opens the screen for the given roof through the navigator, as the user does.</summary>
     Private Shared Function Zeigen(ByVal Dachform As Integer, ByVal DNG As Single, ByVal BF As Single, ByVal Zusammenfassen As Boolean) As childWindDachBereichuebersicht
         LastGenDaten.LastDach_Windsog = True
-        NaviAkualisieren()
+        NaviAktualisieren()
         With LastGenWindDaten
             .Dachform = Dachform : .DNG = DNG : .BF = BF : .Zusammenfassen = Zusammenfassen
             .B = 10 : .L = 20 : .h = 6
