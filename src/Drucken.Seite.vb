@@ -15,8 +15,8 @@ Partial Module Drucken
         ' gibt True zurück, wenn noch Daten folgen
 
         Dim Kopie As String
-        Dim Dummy, ZeilenIndex, MinIndex, MaxIndex As Integer
-        Dim GroesseLangeSeite, GroesseKurzeSeite As Single
+        Dim ZeilenIndex, MaxIndex As Integer
+        Dim GroesseLangeSeite As Single
         Dim Y_neu As Single
         Dim Grafikhoehe, GrafikBreite As Integer
         Dim CalculateMode As Boolean
@@ -366,7 +366,6 @@ Partial Module Drucken
                 ' the end of this block.
                 LastGenSchnee.AktSchneeanhaufung = 0
 
-                Dim StehendeSolarModule As Boolean
                 LastGenSchnee.FormbeiwertMue1()
                 ' MueMin is read before FormbeiwertMue5 runs. The same field is read again
                 ' afterwards into Mue1 and printed as the mu5 value, so these two reads must keep
@@ -1919,8 +1918,7 @@ Partial Module Drucken
 
                             Kopie = Kopie & Format(LastGenSchnee.LastGenSchneeDaten(LastGenSchnee.AktSchneeanhaufung).Mue1, "0.00") & " * " & Format(LastGenSchnee.LastGenSchneeDaten(LastGenSchnee.AktSchneeanhaufung).sk, "0.00") & " = "
                             ' For example, Mue1 = 0.80 and sk = 0.85 give 0.68 kN/m².
-                            Dim gq As Single = LastGenSchnee.LastGenSchneeDaten(LastGenSchnee.AktSchneeanhaufung).sk * LastGenSchnee.LastGenSchneeDaten(LastGenSchnee.AktSchneeanhaufung).Mue1
-                            Kopie = Kopie & Format(gq, "0.00") & " kN/m²"
+                            Kopie = Kopie & Format(LastGenSchnee.LastGenSchneeDaten(LastGenSchnee.AktSchneeanhaufung).sk * LastGenSchnee.LastGenSchneeDaten(LastGenSchnee.AktSchneeanhaufung).Mue1, "0.00") & " kN/m²"
                             X = GroesseLangeSeite
 
                             SmartPrint(Kopie, AusrichtungWeiter, True)

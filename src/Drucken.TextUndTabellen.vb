@@ -177,7 +177,7 @@ Partial Module Drucken
         Dim Neustarts As Integer
         Dim iWO, iWU As Integer
         Dim strNeu As String = strText
-        Dim sx, sx_alt, sx_neu As Single ' position
+        Dim sx As Single ' position
         Dim Platz As Single
         Dim Durchlauf As Integer
         Dim AnzZeilen As Integer

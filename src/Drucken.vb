@@ -20,13 +20,11 @@ Partial Module Drucken
     Private ZeilenHoehe As Single
     Private AktSeite As Integer
 
-    Private ProfilEG As Single = 0
     Private EinzugLinks As Single
     Private EinzugRechts As Single
 
     Private Const HoehenFaktor As Single = 1.1
 
-    Private SortVek(11) As Integer
     Private SATypVorh1 As Boolean = False
     Private SATypVorh2 As Boolean = False
     Private SATypVorh3 As Boolean = False

@@ -14,13 +14,6 @@ Public Class childStandortAT
     ''' input. It starts True so nothing reacts before OnActivated finishes.
     ''' </summary>
     Private IniModus As Boolean = True
-    Private MouseDownX, MouseDownY As Integer
-    Private WZKMinWidth, WZKMinHeight As Integer
-    Private Const WZKMaxWidth As Integer = 1000
-    Private Const WZKMaxHeight As Integer = 1353
-    Private WZKZoomStatus As Integer = 0
-    Private KalibState As Integer = 0
-    Private Const maxZoom As Integer = 5
 #End Region
 #Region "Ortssuche..."
     ''' <summary>

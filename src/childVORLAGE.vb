@@ -13,12 +13,12 @@ Public Class childVORLAGE
 #Region " Direkt agierende Buttons "
     Private Sub ButtonZurueck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonZurueck.Click
         ' Step -1 goes to the previous entry screen.
-        Dim ret As Boolean = Navigation.NaviPerButton(-1, False)
+        Navigation.NaviPerButton(-1, False)
     End Sub
 
     Private Sub ButtonWeiter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonWeiter.Click
         ' Step 1 goes to the next screen.
-        Dim ret As Boolean = Navigation.NaviPerButton(1, False)
+        Navigation.NaviPerButton(1, False)
     End Sub
 #End Region
 

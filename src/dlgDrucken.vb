@@ -3,14 +3,7 @@ Public Class dlgDrucken
     Private pNr As Integer
     Private BackupMarkiert As Integer
     Private VorschauModus As Boolean
-    Private RLinks, RRechts, ROben, RUnten As Single
     Private IniModus As Boolean = True
-    Private Const MM_LOMETRIC As Integer = 2
-    Private Declare Function SetMapMode Lib "gdi32" (ByVal hdc As IntPtr, _
-        ByVal nMapMode As Integer) As Long
-    Private Declare Function Rectangle Lib "gdi32" (ByVal hdc As IntPtr, _
-      ByVal X1 As Integer, ByVal Y1 As Integer, ByVal X2 As Integer, _
-      ByVal Y2 As Integer) As Long
     Public Sub New()
         MyBase.New()
         'This call is required by the Windows Form Designer.
